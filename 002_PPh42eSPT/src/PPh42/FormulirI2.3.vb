@@ -1,0 +1,587 @@
+Imports DataTemplate.PPh42
+Imports DataAccess.PPh42
+Imports System.Text
+
+Imports System.IO
+
+Namespace PPh42
+Partial Public Class FormulirI2
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' These fields are written by the export thread and read on the UI thread, either through
+    ''' Timer1 or through the done and error handlers.
+    ''' </summary>
+    Private StatusThread As String
+    Private ExThread As Exception
+
+    'thread create file
+    Private Sub ThreadCreateFileCsv(ByVal Param As ObjParam)
+        ' CsvFilePath is a file-name prefix, not a folder. Each suffix is appended straight onto
+        ' it, so the first file becomes "...\DaftarBupotExporF113309.csv".
+        Dim CsvFilePath As String = Param.CsvFolderPath & "\DaftarBupotExpor"
+        Dim dbBp As New BuktiPotong(ACCESS_FILE_PATH)
+
+        Dim BpA As BuktiPotongA
+        Dim BpB As BuktiPotongB
+        Dim csvCov As StreamWriter
+
+        Dim csvValue1 As String
+        Dim csv113309 As StreamWriter
+        Dim csv113310 As StreamWriter
+        Dim csv113311 As StreamWriter
+        Dim csv113312 As StreamWriter
+        Dim csv113316 As StreamWriter
+        Dim csv113317 As StreamWriter
+        Dim csv113319 As StreamWriter
+        Dim csv113321 As StreamWriter
+        Dim csvPP23 As StreamWriter
+
+        Dim d1, d2, d3, d4, d5, d6, d7, d8, d9 As String
+
+        Dim DataRowView As DataRow
+        Dim re As Exception
+
+        Dim e As Exception
+
+        Dim IsNotBoilerplate As Boolean
+        Dim FormulirNumber As String
+
+        Dim _113309lines As Integer
+        Dim _113310lines As Integer
+        Dim _113311lines As Integer
+        Dim _113312lines As Integer
+        Dim _113316lines As Integer
+        Dim _113317lines As Integer
+        Dim _113319lines As Integer
+        Dim _113321lines As Integer
+        Dim _PP23lines As Integer
+
+        Dim _COVID19lines As Integer
+
+        Try
+            StatusThread = "Menyiapkan temporary file"
+
+            Dim csvHeaderBp113309 = "NPWP WP Dipotong;Nama WP Dipotong;Alamat WP Dipotong" _
+                & ";Nomor Bukti Potong;Tanggal Bukti Potong" _
+                & ";Uraian Penghasilan;Bruto;PPh;Npwp Pemotong;Nama Pemotong;"
+
+            Dim csvHeaderBp113310 = "NPWP WP Dipotong;Nama WP Dipotong;Alamat WP Dipotong" _
+                & ";Nomor Bukti Potong;Tanggal Bukti Potong" _
+                & ";Deposito Rp Bruto;PPh;DN/LN" _
+                & ";Deposito Valas Premi Forward Bruto;PPh;DN/LN" _
+                & ";Deposito Valas Tanpa Premi Forward Bruto;PPh;DN/LN" _
+                & ";Sertifikat Deposito Bruto;PPh;DN/LN" _
+                & ";Tabungan Bruto;PPh;DN/LN;SBI Bruto;PPh;Jasa Giro Bruto;PPh" _
+                & ";Uraian Lainnya;Penghasilan Lainnya Bruto;PPh" _
+                & ";Npwp Pemotong;Nama Pemotong;"
+
+            Dim csvHeaderBp113311 = "NPWP WP Dipotong;Nama WP Dipotong;Alamat WP Dipotong" _
+                & ";Nomor Bukti Potong;Tanggal Bukti Potong" _
+                & ";Saham Pendiri Bruto;PPh;Bukan Saham Pendiri Bruto;PPh" _
+                & ";Npwp Pemotong;Nama Pemotong;"
+
+            Dim csvHeaderBp113312 = "NPWP WP Dipotong;Nama WP Dipotong;Alamat WP Dipotong" _
+                & ";NOP;Lokasi;Nomor Bukti Potong;Tanggal Bukti Potong;Bruto;PPh" _
+                & ";Npwp Pemotong;Nama Pemotong;"
+
+            Dim csvHeaderBp113316 = "NPWP WP Dipotong;Nama WP Dipotong;Alamat WP Dipotong" _
+                & ";Nomor Bukti Potong;Tanggal Bukti Potong" _
+                & ";Pelaksana Jaskon Kecil Bruto;PPh;Pelaksana Jaskon Non Kualifikasi Bruto;PPh" _
+                & ";Pelaksana Jaskon Lainnya Bruto;PPh;Perencana/Pengawas Jaskon Bruto;PPh;Perencanaan/Pengawasan;" _
+                & "Perencana/Pengawas Jaskon Non Kualifikasi Bruto;PPh;Perencanaan/Pengawasan" _
+                & ";Npwp Pemotong;Nama Pemotong;"
+
+            Dim csvHeaderBp113317 = "NPWP WP Dipotong;Nama WP Dipotong;Alamat WP Dipotong" _
+                & ";Nomor Bukti Potong;Tanggal Bukti Potong;Nama Obligasi;Jumlah Nominal" _
+                & ";Nomor Seri;Tingkat Bunga;Tanggal Jatuh Tempo;Tanggal Perolehan" _
+                & ";Tanggal Penjualan;Harga Perolehan Bersih;Harga Jual Bersih;Diskonto;Bunga;Bruto" _
+                & ";PPh;Npwp Pemotong;Nama Pemotong;"
+
+            Dim csvHeaderBp113319 = "NPWP WP Dipotong;Nama WP Dipotong;Alamat WP Dipotong" _
+                & ";Nomor Bukti Potong;Tanggal Bukti Potong;Bruto;PPh" _
+                & ";Npwp Pemotong;Nama Pemotong;"
+
+            Dim csvHeaderBp113321 = "NPWP WP Dipotong;Nama WP Dipotong;Alamat WP Dipotong" _
+                & ";Nomor Bukti Potong;Tanggal Bukti Potong;Bruto;PPh" _
+                & ";Npwp Pemotong;Nama Pemotong;"
+
+            Dim csvHeaderBpPP23 = "NPWP WP Dipotong;Nama WP Dipotong;Alamat WP Dipotong" _
+                & ";NTPN;Tanggal NTPN;Bruto;PPh" _
+                & ";Npwp Pemotong;Nama Pemotong;"
+
+            Dim csvHeaderBpCOVID19 = "NPWP WP Dipotong;Nama WP Dipotong;Alamat WP Dipotong" _
+                & ";Nomor Bukti Potong;Tanggal Bukti Potong;Bruto;PPh" _
+                & ";Npwp Pemotong;Nama Pemotong;"
+
+
+            ' Passing False overwrites an earlier export of the same name. The header goes in at
+            ' once, so every file exists even if it gets no rows. That is why deletion later
+            ' relies on the row counters, not on file size.
+            csv113309 = New StreamWriter(CsvFilePath & "F113309.csv", False, Encoding.UTF8)
+            csv113309.WriteLine(csvHeaderBp113309)
+
+            csv113310 = New StreamWriter(CsvFilePath & "F113310.csv", False, Encoding.UTF8)
+            csv113310.WriteLine(csvHeaderBp113310)
+
+            csv113311 = New StreamWriter(CsvFilePath & "F113311.csv", False, Encoding.UTF8)
+            csv113311.WriteLine(csvHeaderBp113311)
+
+            csv113312 = New StreamWriter(CsvFilePath & "F113312.csv", False, Encoding.UTF8)
+            csv113312.WriteLine(csvHeaderBp113312)
+
+            csv113316 = New StreamWriter(CsvFilePath & "F113316.csv", False, Encoding.UTF8)
+            csv113316.WriteLine(csvHeaderBp113316)
+
+            csv113317 = New StreamWriter(CsvFilePath & "F113317.csv", False, Encoding.UTF8)
+            csv113317.WriteLine(csvHeaderBp113317)
+
+            csv113319 = New StreamWriter(CsvFilePath & "F113319.csv", False, Encoding.UTF8)
+            csv113319.WriteLine(csvHeaderBp113319)
+
+            csv113321 = New StreamWriter(CsvFilePath & "F113321.csv", False, Encoding.UTF8)
+            csv113321.WriteLine(csvHeaderBp113321)
+
+            csvPP23 = New StreamWriter(CsvFilePath & "PP23.csv", False, Encoding.UTF8)
+            csvPP23.WriteLine(csvHeaderBpPP23)
+
+            csvCov = New StreamWriter(CsvFilePath & "COVID19.csv", False, Encoding.UTF8)
+            csvCov.WriteLine(csvHeaderBpCOVID19)
+
+
+            ' The data file is opened only after all output files are created. A failure while
+            ' creating them still reaches the Finally block below.
+            dbBp.Open()
+            CurrPbValue = 0
+
+            _113309lines = 0
+            _113310lines = 0
+            _113311lines = 0
+            _113312lines = 0
+            _113316lines = 0
+            _113317lines = 0
+            _113319lines = 0
+            _113321lines = 0
+            _PP23lines = 0
+
+            _COVID19lines = 0
+
+            For Each DataRowView In Param.DtView.Rows
+
+                ' CurrPbValue counts from 0 and rises only after a row is written, so the first
+                ' slip shows as "ke-0".
+                StatusThread = "Menyimpan Bukti Potong ke-" & CurrPbValue
+
+                IsNotBoilerplate = True
+                Try
+                    ' A slip that GetBpA cannot load is treated as a boilerplate slip and read
+                    ' again with GetBpB. If GetBpB also throws, the outer handler catches it and
+                    ' the whole export stops.
+                    BpA = dbBp.GetBpA(CStr(DataRowView("IdBp")))
+                Catch re
+                    'bukti potong terjadi pada formulir boilerplate
+                    IsNotBoilerplate = False
+                    ' Every slip read this way goes to F113317, whatever its form number.
+                    BpB = dbBp.GetBpB(CStr(DataRowView("IdBp")))
+                End Try
+
+                If IsNotBoilerplate Then
+                    ' Field values are written as they are, so a ';' or a line break inside one
+                    ' shifts the columns. Every line ends with ';', and so does every header.
+                    csvValue1 = BpA.Npwp & ";"
+                    csvValue1 &= BpA.Nama & ";"
+                    csvValue1 &= BpA.Alamat & ";"
+                    FormulirNumber = CStr(BpA.IdFormulir)
+
+                    ' _113309
+                    If FormulirNumber = "4" Then
+                        csvValue1 &= BpA.Nomor & ";"
+                        csvValue1 &= BpA.Tanggal & ";"
+
+                        ' With more than one detail, the fixed label is written instead of a
+                        ' description. Otherwise the first detail is indexed, so a slip on this
+                        ' form needs at least one detail.
+                        If (BpA.DetilBp.Count > 1) Then
+                            csvValue1 &= "Uraian Penghasilan" & ";"
+                        Else
+                            csvValue1 &= BpA.DetilBp(0).Uraian & ";"
+                        End If
+
+                        csvValue1 &= BpA.JumlahBruto & ";"
+                        csvValue1 &= BpA.JumlahPPh & ";"
+
+                        csvValue1 &= BpA.NpwpPemotong & ";"
+                        csvValue1 &= BpA.NamaPemotong & ";"
+
+                        csv113309.WriteLine(csvValue1)
+                        _113309lines += 1
+
+                        ' _113310
+                    ElseIf FormulirNumber = "5" Then
+                        csvValue1 &= BpA.Nomor & ";"
+                        csvValue1 &= BpA.Tanggal & ";"
+
+                        ' Each placeholder holds as many separators as its income type fills. An
+                        ' absent type still keeps the later columns in place. If a type appears
+                        ' twice, the last detail wins.
+                        d1 = ";;;"
+                        d2 = ";;;"
+                        d3 = ";;;"
+                        d4 = ";;;"
+                        d5 = ";;;"
+                        d6 = ";;"
+                        d7 = ";;"
+                        d8 = ";;;"
+                        d9 = ";;"
+
+                        For Each DetilBp As DetilBuktiPotongA In BpA.DetilBp
+                            Select Case DetilBp.IdJenisPenghasilan
+                                Case 2
+                                    d1 = CStr(DetilBp.Bruto) & ";" & CStr(DetilBp.PPh) & ";" & DetilBp.Opsi & ";"
+                                Case 3
+                                    d2 = CStr(DetilBp.Bruto) & ";" & CStr(DetilBp.PPh) & ";" & DetilBp.Opsi & ";"
+                                Case 4
+                                    d3 = CStr(DetilBp.Bruto) & ";" & CStr(DetilBp.PPh) & ";" & DetilBp.Opsi & ";"
+                                Case 5
+                                    d4 = CStr(DetilBp.Bruto) & ";" & CStr(DetilBp.PPh) & ";" & DetilBp.Opsi & ";"
+                                Case 6
+                                    d5 = CStr(DetilBp.Bruto) & ";" & CStr(DetilBp.PPh) & ";" & DetilBp.Opsi & ";"
+                                Case 7
+                                    d6 = CStr(DetilBp.Bruto) & ";" & CStr(DetilBp.PPh) & ";"
+                                Case 8
+                                    d7 = CStr(DetilBp.Bruto) & ";" & CStr(DetilBp.PPh) & ";"
+                                Case 9
+                                    d8 = DetilBp.Uraian & ";" & CStr(DetilBp.Bruto) & ";" & CStr(DetilBp.PPh) & ";"
+                                Case 10
+                                    d9 = CStr(DetilBp.Bruto) & ";" & CStr(DetilBp.PPh) & ";"
+                            End Select
+                        Next
+
+                        ' The groups are joined in the header's order. Reordering d1 to d9 would
+                        ' move the values under the wrong headings.
+                        csvValue1 = csvValue1 & d1 & d2 & d3 & d4 & d5 & d6 & d7 & d8 & d9
+                        csvValue1 &= BpA.NpwpPemotong & ";"
+                        csvValue1 &= BpA.NamaPemotong & ";"
+
+                        csv113310.WriteLine(csvValue1)
+                        _113310lines += 1
+
+                        ' _113311
+                    ElseIf FormulirNumber = "6" Then
+                        csvValue1 &= BpA.Nomor & ";"
+                        csvValue1 &= BpA.Tanggal & ";"
+
+                        ' Income type 10 fills the founder-share pair and type 11 the non-founder
+                        ' pair. Type 10 means something else on form 5.
+                        d1 = ";;"
+                        d2 = ";;"
+
+                        For Each DetilBp As DetilBuktiPotongA In BpA.DetilBp
+
+                            Select Case DetilBp.IdJenisPenghasilan
+                                Case 10
+                                    d1 = CStr(DetilBp.Bruto) & ";" & CStr(DetilBp.PPh) & ";"
+                                Case 11
+                                    d2 = CStr(DetilBp.Bruto) & ";" & CStr(DetilBp.PPh) & ";"
+                            End Select
+                        Next
+                        csvValue1 = csvValue1 & d1 & d2
+
+                        csvValue1 &= BpA.NpwpPemotong & ";"
+                        csvValue1 &= BpA.NamaPemotong & ";"
+
+                        csv113311.WriteLine(csvValue1)
+                        _113311lines += 1
+
+                        ' _113312
+                    ElseIf FormulirNumber = "7" Then
+                        ' NOP and Lokasi come before Nomor on this form, matching its header
+                        ' order.
+                        csvValue1 &= BpA.Nop & ";"
+                        csvValue1 &= BpA.Lokasi & ";"
+                        csvValue1 &= BpA.Nomor & ";"
+                        csvValue1 &= BpA.Tanggal & ";"
+
+                        csvValue1 &= BpA.JumlahBruto & ";"
+                        csvValue1 &= BpA.JumlahPPh & ";"
+
+                        csvValue1 &= BpA.NpwpPemotong & ";"
+                        csvValue1 &= BpA.NamaPemotong & ";"
+
+                        csv113312.WriteLine(csvValue1)
+                        _113312lines += 1
+
+                        ' _113316
+                    ElseIf FormulirNumber = "8" Then
+                        csvValue1 &= BpA.Nomor & ";"
+                        csvValue1 &= BpA.Tanggal & ";"
+
+                        d1 = ";;"
+                        d2 = ";;"
+                        d3 = ";;"
+                        ' The last two groups carry a third field, Opsi, for the
+                        ' Perencanaan/Pengawasan column.
+                        d4 = ";;;"
+                        d5 = ";;;"
+
+                        For Each DetilBp As DetilBuktiPotongA In BpA.DetilBp
+
+                            Select Case DetilBp.IdJenisPenghasilan
+                                Case 13
+                                    d1 = CStr(DetilBp.Bruto) & ";" & CStr(DetilBp.PPh) & ";"
+                                Case 14
+                                    d2 = CStr(DetilBp.Bruto) & ";" & CStr(DetilBp.PPh) & ";"
+                                Case 15
+                                    d3 = CStr(DetilBp.Bruto) & ";" & CStr(DetilBp.PPh) & ";"
+                                Case 16
+                                    d4 = CStr(DetilBp.Bruto) & ";" & CStr(DetilBp.PPh) & ";" & DetilBp.Opsi & ";"
+                                Case 17
+                                    d5 = CStr(DetilBp.Bruto) & ";" & CStr(DetilBp.PPh) & ";" & DetilBp.Opsi & ";"
+                            End Select
+                        Next
+
+                        ' The groups are joined in the header's column order here as well.
+                        csvValue1 = csvValue1 & d1 & d2 & d3 & d4 & d5
+                        csvValue1 &= BpA.NpwpPemotong & ";"
+                        csvValue1 &= BpA.NamaPemotong & ";"
+
+                        csv113316.WriteLine(csvValue1)
+                        _113316lines += 1
+
+                        ' _113319
+                    ElseIf FormulirNumber = "10" Then
+                        csvValue1 &= BpA.Nomor & ";"
+                        csvValue1 &= BpA.Tanggal & ";"
+                        csvValue1 &= BpA.JumlahBruto & ";"
+                        csvValue1 &= BpA.JumlahPPh & ";"
+                        csvValue1 &= BpA.NpwpPemotong & ";"
+                        csvValue1 &= BpA.NamaPemotong & ";"
+
+                        csv113319.WriteLine(csvValue1)
+                        _113319lines += 1
+
+                        ' _113321
+                    ElseIf FormulirNumber = "11" Then
+                        csvValue1 &= BpA.Nomor & ";"
+                        csvValue1 &= BpA.Tanggal & ";"
+                        csvValue1 &= BpA.JumlahBruto & ";"
+                        csvValue1 &= BpA.JumlahPPh & ";"
+                        csvValue1 &= BpA.NpwpPemotong & ";"
+                        csvValue1 &= BpA.NamaPemotong & ";"
+
+                        csv113321.WriteLine(csvValue1)
+                        _113321lines += 1
+
+                        'PP23
+                    ElseIf FormulirNumber = "16" Then
+                        csvValue1 &= BpA.Nomor & ";"
+                        csvValue1 &= BpA.Tanggal & ";"
+                        csvValue1 &= BpA.JumlahBruto & ";"
+                        csvValue1 &= BpA.JumlahPPh & ";"
+                        csvValue1 &= BpA.NpwpPemotong & ";"
+                        csvValue1 &= BpA.NamaPemotong & ";"
+
+                        csvPP23.WriteLine(csvValue1)
+                        _PP23lines += 1
+
+                        'COVID19
+                    ElseIf FormulirNumber = "19" Then
+                        csvValue1 &= BpA.Nomor & ";"
+                        csvValue1 &= BpA.Tanggal & ";"
+                        csvValue1 &= BpA.JumlahBruto & ";"
+                        csvValue1 &= BpA.JumlahPPh & ";"
+                        csvValue1 &= BpA.NpwpPemotong & ";"
+                        csvValue1 &= BpA.NamaPemotong & ";"
+
+                        csvCov.WriteLine(csvValue1)
+                        _COVID19lines += 1
+                    End If
+                Else
+                    csvValue1 = BpB.Npwp & ";"
+                    csvValue1 &= BpB.Nama & ";"
+                    csvValue1 &= BpB.Alamat & ";"
+                    csvValue1 &= BpB.Nomor & ";"
+                    csvValue1 &= BpB.Tanggal & ";"
+                    csvValue1 &= BpB.NamaObligasi & ";"
+                    csvValue1 &= BpB.JumlahNilai & ";"
+                    csvValue1 &= BpB.NomorSeri & ";"
+                    csvValue1 &= BpB.TingkatBunga & ";"
+                    csvValue1 &= BpB.TanggalJatuhTempo & ";"
+                    csvValue1 &= BpB.TanggalPerolehan & ";"
+                    csvValue1 &= BpB.TanggalPenjualan & ";"
+                    csvValue1 &= BpB.JumlahHargaPerolehan & ";"
+                    csvValue1 &= BpB.JumlahHargaJual & ";"
+                    csvValue1 &= BpB.Diskonto & ";"
+                    csvValue1 &= BpB.Bunga & ";"
+                    csvValue1 &= BpB.JumlahBruto & ";"
+                    csvValue1 &= BpB.JumlahPPh & ";"
+                    csvValue1 &= BpB.NpwpPemotong & ";"
+                    csvValue1 &= BpB.NamaPemotong & ";"
+
+                    csv113317.WriteLine(csvValue1)
+                    _113317lines += 1
+                End If
+
+                CurrPbValue += 1
+            Next
+
+            ' Closing flushes the buffered lines to disk. Nothing is written to the file until it
+            ' is closed.
+            csv113309.Close()
+            csv113310.Close()
+            csv113311.Close()
+            csv113312.Close()
+            csv113316.Close()
+            csv113317.Close()
+            csv113319.Close()
+            csv113321.Close()
+            csvPP23.Close()
+            csvCov.Close()
+
+            ' The counters hold data rows only, so a file with just its header is removed. The
+            ' writers must already be closed, or the delete would hit a file still open.
+            If _113309lines = 0 Then File.Delete(CsvFilePath & "F113309.csv")
+            If _113310lines = 0 Then File.Delete(CsvFilePath & "F113310.csv")
+            If _113311lines = 0 Then File.Delete(CsvFilePath & "F113311.csv")
+            If _113312lines = 0 Then File.Delete(CsvFilePath & "F113312.csv")
+            If _113316lines = 0 Then File.Delete(CsvFilePath & "F113316.csv")
+            If _113317lines = 0 Then File.Delete(CsvFilePath & "F113317.csv")
+            If _113319lines = 0 Then File.Delete(CsvFilePath & "F113319.csv")
+            If _113321lines = 0 Then File.Delete(CsvFilePath & "F113321.csv")
+            If _PP23lines = 0 Then File.Delete(CsvFilePath & "PP23.csv")
+            If _COVID19lines = 0 Then File.Delete(CsvFilePath & "COVID19.csv")
+
+            ' This event is raised on the export thread, so its handler has to move to the UI
+            ' thread before touching controls.
+            RaiseEvent OnProcessDone(Me, New EventArgs())
+
+        Catch e
+            ' The exception is stored before the event is raised, so doProcessError can show it
+            ' later on the UI thread.
+            ExThread = e
+            RaiseEvent OnProcessError(Me, New EventArgs())
+        Finally
+            ' Runs on success and on failure alike, so the data file is always closed.
+            dbBp.Close()
+            dbBp.Dispose()
+        End Try
+    End Sub
+
+    'khusus status
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        ' A Windows Forms timer ticks on the UI thread, so doUpdateStatus takes its direct branch
+        ' here.
+        RaiseEvent OnUpdateStatus(Me, New EventArgs())
+    End Sub
+    Public Event OnUpdateStatus As EventHandler
+    Public Event OnProcessDone As EventHandler
+    Public Event OnProcessError As EventHandler
+    Private Sub UpdateStatus(ByVal sender As Object, ByVal e As EventArgs) Handles Me.OnUpdateStatus
+        doUpdateStatus()
+    End Sub
+    Private Sub ProcessDone(ByVal sender As Object, ByVal e As EventArgs) Handles Me.OnProcessDone
+        doProcessDone()
+    End Sub
+    Private Sub ProcessError(ByVal sender As Object, ByVal e As EventArgs) Handles Me.OnProcessError
+        doProcessError()
+    End Sub
+
+    Private Sub doUpdateStatus()
+        ' When called from the export thread, this re-enters itself on the UI thread, because
+        ' controls may only be changed there.
+        If Me.InvokeRequired Then
+            Dim d As New MyDelegate(AddressOf doUpdateStatus)
+            Me.Invoke(d)
+        Else
+            LblStatus.Text = StatusThread
+
+            ' Setting ProgressBar.Value above Maximum throws, so the value is capped. The rows
+            ' loop can count past the maximum.
+            If CurrPbValue > ProgressBar1.Maximum Then
+                ProgressBar1.Value = ProgressBar1.Maximum
+            Else
+                ProgressBar1.Value = CurrPbValue
+            End If
+        End If
+    End Sub
+    Private Sub doProcessDone()
+        ' The same pattern is used here, because this handler is reached from the export thread.
+        If Me.InvokeRequired Then
+            Dim d As New MyDelegate(AddressOf doProcessDone)
+            Me.Invoke(d)
+        Else
+            LblStatus.Text = "SELESAI"
+            ProgressBar1.Value = ProgressBar1.Maximum
+            Timer1.Enabled = False
+            LblStatus.Visible = False
+            ProgressBar1.Visible = False
+
+            ' Button6 is enabled again in both outcomes, success and error.
+            Button6.Enabled = True
+
+            ShowInfo("File berhasil dibuat.")
+        End If
+    End Sub
+    Private Sub doProcessError()
+        If Me.InvokeRequired Then
+            Dim d As New MyDelegate(AddressOf doProcessError)
+            Me.Invoke(d)
+        Else
+            LblStatus.Text &= " ERROR"
+            ProgressBar1.Value = ProgressBar1.Maximum
+            Timer1.Enabled = False
+            LblStatus.Visible = False
+            ProgressBar1.Visible = False
+            Button6.Enabled = True
+            ShowError(ExThread)
+        End If
+    End Sub
+
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        Dim pd As Printing.PrintDocument
+        Dim ppd As MyPrintPreviewDialog
+
+        Try
+            ' With no row selected nothing happens, and no message is shown.
+            If DataGridView1.SelectedRows.Count > 0 Then
+
+                pd = PrepareBpPrintAll()
+
+                ppd = New MyPrintPreviewDialog
+                ppd.ClientSize = New System.Drawing.Size(640, 480)
+                ppd.UseAntiAlias = True
+                ppd.Document = pd
+                ppd.MdiParent = Main
+                ppd.Show()
+            End If
+
+        Catch ex As Exception
+            ShowError(ex)
+        End Try
+
+    End Sub
+    Private Function PrepareBpPrintAll() As Printing.PrintDocument
+        ' Each selected row gets one page. intPagePrinted goes back to 0 so every new preview
+        ' starts from the first selected slip.
+        intPageToPrint = DataGridView1.SelectedRows.Count
+        intPagePrinted = 0
+
+        Dim pd As New Printing.PrintDocument
+        AddHandler pd.PrintPage, AddressOf KertasBpToPrint
+        ' The preview and the printout are both in black and white.
+        pd.DefaultPageSettings.Color = False
+
+        ' PaperSize values are in hundredths of an inch, so 850 x 1300 is 8.5 x 13 inches.
+        pd.DefaultPageSettings.PaperSize = New Printing.PaperSize("F4", 850, 1300)
+        ' Margins are left, right, top and bottom, in hundredths of an inch. That gives 1.00,
+        ' 1.05, 0.47 and 1.50 inches.
+        pd.DefaultPageSettings.Margins = New Printing.Margins(100, 105, 47, 150)
+
+        Return pd
+    End Function
+
+    Private intPageToPrint As Integer
+    Private intPagePrinted As Integer
+
+End Class
+End Namespace
