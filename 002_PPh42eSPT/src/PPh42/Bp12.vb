@@ -27,12 +27,12 @@ Public Class Bp12
         Return MyBase.ShowDialog()
     End Function
 
-    Private TplLampiran As LampiranSpt
-    Public Property LampiranSpt As LampiranSpt
+    Private TplLampiran As DataTemplate.PPh42.LampiranSpt
+    Public Property LampiranSpt As DataTemplate.PPh42.LampiranSpt
         Get
             Return TplLampiran
         End Get
-        Set(value As LampiranSpt)
+        Set(value As DataTemplate.PPh42.LampiranSpt)
             TplLampiran = value
         End Set
     End Property

@@ -27,12 +27,12 @@ Public Class Bp14
     ''' </summary>
     Private EditModeDetilBp As Boolean = False
 
-    Private TplLampiran As LampiranSpt
-    Public Property LampiranSpt() As LampiranSpt
+    Private TplLampiran As DataTemplate.PPh42.LampiranSpt
+    Public Property LampiranSpt() As DataTemplate.PPh42.LampiranSpt
         Get
             Return TplLampiran
         End Get
-        Set(ByVal value As LampiranSpt)
+        Set(ByVal value As DataTemplate.PPh42.LampiranSpt)
             TplLampiran = value
         End Set
     End Property

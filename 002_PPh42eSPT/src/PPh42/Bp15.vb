@@ -11,12 +11,12 @@ Public Class Bp15
     Dim IdBp As Double
     Dim EditMode As Boolean
     Dim TplBp As BuktiPotongA
-    Dim TplLampiran As LampiranSpt
-    Public Property LampiranSpt() As LampiranSpt
+    Dim TplLampiran As DataTemplate.PPh42.LampiranSpt
+    Public Property LampiranSpt() As DataTemplate.PPh42.LampiranSpt
         Get
             Return TplLampiran
         End Get
-        Set(ByVal value As LampiranSpt)
+        Set(ByVal value As DataTemplate.PPh42.LampiranSpt)
             TplLampiran = value
         End Set
     End Property

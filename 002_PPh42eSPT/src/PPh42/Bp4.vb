@@ -11,7 +11,7 @@ Public Class Bp4
     Private TplBp As BuktiPotongA
     Private IdDetilBpEdit As String
     Private EditModeDetilBp As Boolean = False
-    Private TplLampiran As LampiranSpt
+    Private TplLampiran As DataTemplate.PPh42.LampiranSpt
     ''' <summary>
     ''' Id for detail lines not yet saved. It starts at -1 and is decremented after each add, so
     ''' every new line gets its own id. Edit and delete use that id to find the line.
@@ -28,11 +28,11 @@ Public Class Bp4
         Return Me.ShowDialog()
     End Function
 
-    Public Property LampiranSpt() As LampiranSpt
+    Public Property LampiranSpt() As DataTemplate.PPh42.LampiranSpt
         Get
             Return TplLampiran
         End Get
-        Set(ByVal Value As LampiranSpt)
+        Set(ByVal Value As DataTemplate.PPh42.LampiranSpt)
             TplLampiran = Value
         End Set
     End Property

@@ -10,7 +10,6 @@ Namespace PPh42
 Partial Public Class FormulirI1
     Inherits System.Windows.Forms.Form
 
-    Private Property TplIdk As DataTemplate.PPh42.IndukSpt
 
     ''' <summary>
     ''' A blank template is assigned first so TplIdk is never Nothing, even if the database call
