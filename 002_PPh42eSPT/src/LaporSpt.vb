@@ -1,8 +1,8 @@
 #Region "Imports"
 
 Imports DataTemplate.HeaderSpt
-Imports DataTemplate.SuratSetoranPajak
-Imports DataTemplate.Pemindahbukuan
+Imports DataTemplate.SSP
+Imports DataTemplate.Pbk
 Imports DataTemplate.ProfileWajibPajak
 Imports DataTemplate.PPh42.IndukSpt
 Imports DataTemplate.PPh42.BuktiPotongA

@@ -53,7 +53,7 @@ Public Class ListSsp
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim dataAccess As HeaderSpt = New HeaderSpt(ACCESS_FILE_PATH)
+        Dim dataAccess As DataAccess.HeaderSpt = New DataAccess.HeaderSpt(ACCESS_FILE_PATH)
 
         Try
             Using ssp As New InputSsp()

@@ -1,5 +1,4 @@
-Imports PPh42.eSPT.DataAccess.PPh42
-Imports PPh42.eSPT.Template
+Imports DataAccess.PPh42
 
 Namespace PPh42
 Partial Public Class FormulirI1

@@ -1,6 +1,6 @@
 Imports DataTemplate.PPh42
 Imports DataAccess.PPh42
-Imports DataExcel.Util
+Imports DataExcel
 
 Namespace PPh42
 Partial Public Class FormulirI1

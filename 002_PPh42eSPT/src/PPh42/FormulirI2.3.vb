@@ -16,7 +16,7 @@ Partial Public Class FormulirI2
     Private ExThread As Exception
 
     'thread create file
-    Private Sub ThreadCreateFileCsv(ByVal Param As ObjParam)
+    Private Sub GenerateCsvEkspor(ByVal Param As ObjParam)
         ' CsvFilePath is a file-name prefix, not a folder. Each suffix is appended straight onto
         ' it, so the first file becomes "...\DaftarBupotExporF113309.csv".
         Dim CsvFilePath As String = Param.CsvFolderPath & "\DaftarBupotExpor"

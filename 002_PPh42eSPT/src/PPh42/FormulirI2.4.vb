@@ -1,6 +1,6 @@
 Imports System.Data.OleDb
 Imports System.Threading
-Imports PPh42.eSPT.DAO
+Imports DataAccess
 
 Namespace PPh42
 Partial Public Class FormulirI2
