@@ -583,5 +583,150 @@ Partial Public Class FormulirI2
     Private intPageToPrint As Integer
     Private intPagePrinted As Integer
 
+    ''' <summary>
+    ''' Each call draws the slip of one selected row: page intPagePrinted shows
+    ''' SelectedRows(intPagePrinted), read with GetBpB for form 9 and GetBpA for the others.
+    ''' </summary>
+    Private Sub KertasBpToPrint(ByVal sender As Object, ByVal e As Printing.PrintPageEventArgs)
+        Dim dao As New BuktiPotong(ACCESS_FILE_PATH)
+        Try
+            Dim Row As DataGridViewRow = DataGridView1.SelectedRows(intPagePrinted)
+            Dim IdBp As String = CStr(Row.Cells("IdBp").Value)
+            Dim NamaFormulir As String = CStr(Row.Cells("NamaFormulir").Value)
+
+            Dim logo As Image = Image.FromFile("path1.jpg")
+            e.Graphics.DrawImage(logo, New Point(37, 52))
+
+            dao.Open()
+
+            Dim pgFont3a As New Font("Arial", 7, FontStyle.Bold)
+            Dim pgFont3b As New Font("Arial", 8, FontStyle.Bold)
+            Dim nrmFont3a As New Font("Arial", 7)
+            Dim p2 As New System.Drawing.Pen(Brushes.Black, 2)
+            Dim p1 As New System.Drawing.Pen(Brushes.Black, 1)
+            Dim sf As New StringFormat
+            sf.LineAlignment = StringAlignment.Center
+            Dim sfr As New StringFormat
+            sfr.FormatFlags = StringFormatFlags.DirectionRightToLeft
+            sfr.LineAlignment = StringAlignment.Center
+            Dim sfc As New StringFormat
+            sfc.Alignment = StringAlignment.Center
+            sfc.LineAlignment = StringAlignment.Center
+            e.PageSettings.PaperSize = New Printing.PaperSize("F4", 850, 1300)
+            e.PageSettings.Margins = New Printing.Margins(0, 0, 0, 0)
+
+            ' Corner marks and the header box (y 35..120) as on the slip list of ListCetak.
+            For Each x As Integer In {20, 817 - 29}
+                e.Graphics.FillRectangle(Brushes.Black, New Rectangle(x, 21, 20, 6))
+                e.Graphics.FillRectangle(Brushes.Black, New Rectangle(x, 1282, 20, 6))
+            Next
+            e.Graphics.DrawRectangle(p2, New Rectangle(20, 35, 788, 85))
+            e.Graphics.DrawLine(p1, 115, 35, 115, 120)
+            e.Graphics.DrawLine(p1, 216, 35, 216, 120)
+            e.Graphics.DrawLine(p1, 620, 35, 620, 120)
+            e.Graphics.DrawString("KEMENTERIAN", pgFont3a, Brushes.Black, New PointF(129, 47))
+            e.Graphics.DrawString("KEUANGAN R.I.", pgFont3a, Brushes.Black, New PointF(128, 65))
+            e.Graphics.DrawString("DIREKTORAT", pgFont3a, Brushes.Black, New PointF(132, 85))
+            e.Graphics.DrawString("JENDERAL PAJAK", pgFont3a, Brushes.Black, New PointF(120, 100))
+            e.Graphics.DrawString("BUKTI PEMOTONGAN/PEMUNGUTAN" & vbCrLf & "PPh FINAL PASAL 4 AYAT (2)", pgFont3b, Brushes.Black, New Rectangle(216, 40, 404, 36), sfc)
+            e.Graphics.DrawString(NamaFormulir, nrmFont3a, Brushes.Black, New Rectangle(222, 76, 392, 40), sfc)
+            e.Graphics.DrawString("Masa Pajak", pgFont3a, Brushes.Black, New PointF(630, 50))
+            e.Graphics.DrawString(SESSION_SPT.MasaPjk.ToString.PadLeft(2, "0"c) & "/" & SESSION_SPT.ThnPjk, nrmFont3a, Brushes.Black, New PointF(720, 50))
+
+            ' One label and value a line, 22 px apart, from y; amounts are right-aligned in the
+            ' value column when kanan is True.
+            Dim y As Integer = 140
+            Dim Baris = Sub(label As String, nilai As String, kanan As Boolean)
+                            e.Graphics.DrawString(label, nrmFont3a, Brushes.Black, New Rectangle(40, y, 300, 22), sf)
+                            e.Graphics.DrawString(":", nrmFont3a, Brushes.Black, New Rectangle(340, y, 10, 22), sf)
+                            e.Graphics.DrawString(nilai, nrmFont3a, Brushes.Black, New Rectangle(355, y, 430, 22), If(kanan, sfr, sf))
+                            y += 22
+                        End Sub
+            Dim Judul = Sub(teks As String)
+                            y += 10
+                            e.Graphics.DrawString(teks, pgFont3a, Brushes.Black, New Rectangle(20, y, 788, 22), sf)
+                            e.Graphics.DrawLine(p1, 20, y + 22, 808, y + 22)
+                            y += 26
+                        End Sub
+
+            Dim Nomor, Tanggal, NpwpPemotong, NamaPemotong As String
+            Judul("A. IDENTITAS WAJIB PAJAK YANG DIPOTONG/DIPUNGUT")
+            If CInt(Row.Cells("IdFormulir").Value) = 9 Then
+                Dim BpB As BuktiPotongB = dao.GetBpB(IdBp)
+                Nomor = BpB.Nomor : Tanggal = BpB.Tanggal : NpwpPemotong = BpB.NpwpPemotong : NamaPemotong = BpB.NamaPemotong
+                Baris("NPWP", FormatNpwp(BpB.Npwp), False)
+                Baris("Nama", BpB.Nama, False)
+                Baris("Alamat", BpB.Alamat, False)
+                Judul("B. OBLIGASI / SURAT BERHARGA NEGARA")
+                Baris("Nama Obligasi", BpB.NamaObligasi, False)
+                Baris("Nomor Seri", BpB.NomorSeri, False)
+                Baris("Jumlah Nilai Nominal (Rp)", FormatRupiah(BpB.JumlahNilai, False), True)
+                Baris("Tingkat Bunga (% per tahun)", FormatRupiah(BpB.TingkatBunga, True), True)
+                Baris("Tanggal Jatuh Tempo", BpB.TanggalJatuhTempo, False)
+                Baris("Tanggal Perolehan", BpB.TanggalPerolehan, False)
+                Baris("Tanggal Penjualan", BpB.TanggalPenjualan, False)
+                Baris("Harga Perolehan Bersih (Rp)", FormatRupiah(BpB.JumlahHargaPerolehan, False), True)
+                Baris("Harga Jual Bersih (Rp)", FormatRupiah(BpB.JumlahHargaJual, False), True)
+                Baris("Diskonto (Rp)", FormatRupiah(BpB.Diskonto, False), True)
+                Baris("Bunga (Rp)", FormatRupiah(BpB.Bunga, False), True)
+                Baris("Jumlah Penghasilan Bruto (Rp)", FormatRupiah(BpB.JumlahBruto, False), True)
+                Baris("Tarif (%)", FormatRupiah(BpB.Tarif, True), True)
+                Baris("PPh yang Dipotong/Dipungut (Rp)", FormatRupiah(BpB.JumlahPPh, False), True)
+            Else
+                Dim BpA As BuktiPotongA = dao.GetBpA(IdBp)
+                Nomor = BpA.Nomor : Tanggal = BpA.Tanggal : NpwpPemotong = BpA.NpwpPemotong : NamaPemotong = BpA.NamaPemotong
+                Baris("NPWP", FormatNpwp(BpA.Npwp), False)
+                Baris("Nama", BpA.Nama, False)
+                Baris("Alamat", BpA.Alamat, False)
+                If BpA.Nop <> "" Then Baris("NOP", BpA.Nop, False)
+                If BpA.Lokasi <> "" Then Baris("Lokasi Tanah dan/atau Bangunan", BpA.Lokasi, False)
+                Judul("B. PENGHASILAN")
+                ' Columns: uraian 20..430, bruto 430..580, tarif 580..660, PPh 660..808.
+                e.Graphics.DrawString("Uraian", pgFont3a, Brushes.Black, New Rectangle(20, y, 410, 22), sfc)
+                e.Graphics.DrawString("Jumlah Bruto (Rp)", pgFont3a, Brushes.Black, New Rectangle(430, y, 150, 22), sfc)
+                e.Graphics.DrawString("Tarif (%)", pgFont3a, Brushes.Black, New Rectangle(580, y, 80, 22), sfc)
+                e.Graphics.DrawString("PPh (Rp)", pgFont3a, Brushes.Black, New Rectangle(660, y, 148, 22), sfc)
+                Dim yAwal As Integer = y
+                y += 22
+                For Each Dtl As DetilBuktiPotongA In BpA.DetilBp
+                    e.Graphics.DrawLine(p1, 20, y, 808, y)
+                    e.Graphics.DrawString(If(Dtl.Uraian <> "", Dtl.Uraian, NamaFormulir), nrmFont3a, Brushes.Black, New Rectangle(25, y, 400, 22), sf)
+                    e.Graphics.DrawString(FormatRupiah(Dtl.Bruto, False), nrmFont3a, Brushes.Black, New Rectangle(430, y, 145, 22), sfr)
+                    e.Graphics.DrawString(FormatRupiah(Dtl.Tarif, True), nrmFont3a, Brushes.Black, New Rectangle(580, y, 80, 22), sfc)
+                    e.Graphics.DrawString(FormatRupiah(Dtl.PPh, False), nrmFont3a, Brushes.Black, New Rectangle(660, y, 143, 22), sfr)
+                    y += 22
+                Next
+                e.Graphics.DrawLine(p1, 20, y, 808, y)
+                e.Graphics.DrawString("JUMLAH", pgFont3a, Brushes.Black, New Rectangle(25, y, 400, 22), sf)
+                e.Graphics.DrawString(FormatRupiah(BpA.JumlahBruto, False), pgFont3a, Brushes.Black, New Rectangle(430, y, 145, 22), sfr)
+                e.Graphics.DrawString(FormatRupiah(BpA.JumlahPPh, False), pgFont3a, Brushes.Black, New Rectangle(660, y, 143, 22), sfr)
+                y += 22
+                e.Graphics.DrawRectangle(p1, New Rectangle(20, yAwal, 788, y - yAwal))
+                For Each x As Integer In {430, 580, 660}
+                    e.Graphics.DrawLine(p1, x, yAwal, x, y)
+                Next
+            End If
+
+            Judul("C. IDENTITAS PEMOTONG/PEMUNGUT")
+            Baris("Nomor Bukti Pemotongan/Pemungutan", Nomor, False)
+            Baris("Tanggal", Tanggal, False)
+            Baris("NPWP", FormatNpwp(NpwpPemotong), False)
+            Baris("Nama", NamaPemotong, False)
+            e.Graphics.DrawString("Tanda Tangan & Cap", nrmFont3a, Brushes.Black, New PointF(580, y + 10))
+            e.Graphics.DrawRectangle(p2, New Rectangle(20, 130, 788, y + 90 - 130))
+
+            ' Pages are counted across PrintPage calls, as in ListCetak.
+            intPagePrinted += 1
+            If intPagePrinted < intPageToPrint Then
+                e.HasMorePages = True
+            Else
+                intPagePrinted = 0
+            End If
+        Finally
+            dao.Close()
+            dao.Dispose()
+        End Try
+    End Sub
+
 End Class
 End Namespace

@@ -35,7 +35,7 @@ Partial Public Class FormulirI2
 
 #Region "Variables"
     Private Property TplLampiran As DataTemplate.PPh42.LampiranSpt
-    Private Property KodeFormulir As Integer
+    Private Property KodeFormulir As Integer = 2
 #End Region
 
     Private Sub DataGridView1_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEnter
