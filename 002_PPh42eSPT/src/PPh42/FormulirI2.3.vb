@@ -40,7 +40,6 @@ Partial Public Class FormulirI2
         Dim d1, d2, d3, d4, d5, d6, d7, d8, d9 As String
 
         Dim DataRowView As DataRow
-        Dim re As Exception
 
         Dim e As Exception
 
@@ -173,17 +172,16 @@ Partial Public Class FormulirI2
                 StatusThread = "Menyimpan Bukti Potong ke-" & CurrPbValue
 
                 IsNotBoilerplate = True
-                Try
-                    ' A slip that GetBpA cannot load is treated as a boilerplate slip and read
-                    ' again with GetBpB. If GetBpB also throws, the outer handler catches it and
-                    ' the whole export stops.
-                    BpA = dbBp.GetBpA(CStr(DataRowView("IdBp")))
-                Catch re
+                ' Form 9 slips live in TbPPh42BuktiPotongB, whose IdBp values overlap those of
+                ' TbPPh42BuktiPotongA, so the row's form picks the table. A slip that cannot be
+                ' loaded throws to the outer handler and the whole export stops.
+                If CInt(DataRowView("IdFormulir")) = 9 Then
                     'bukti potong terjadi pada formulir boilerplate
                     IsNotBoilerplate = False
-                    ' Every slip read this way goes to F113317, whatever its form number.
                     BpB = dbBp.GetBpB(CStr(DataRowView("IdBp")))
-                End Try
+                Else
+                    BpA = dbBp.GetBpA(CStr(DataRowView("IdBp")))
+                End If
 
                 If IsNotBoilerplate Then
                     ' Field values are written as they are, so a ';' or a line break inside one
@@ -607,8 +605,9 @@ Partial Public Class FormulirI2
             Dim sf As New StringFormat
             sf.LineAlignment = StringAlignment.Center
             Dim sfr As New StringFormat
-            sfr.FormatFlags = StringFormatFlags.DirectionRightToLeft
+            sfr.Alignment = StringAlignment.Far
             sfr.LineAlignment = StringAlignment.Center
+            sfr.FormatFlags = StringFormatFlags.NoClip
             Dim sfc As New StringFormat
             sfc.Alignment = StringAlignment.Center
             sfc.LineAlignment = StringAlignment.Center
@@ -639,12 +638,12 @@ Partial Public Class FormulirI2
             Dim Baris = Sub(label As String, nilai As String, kanan As Boolean)
                             e.Graphics.DrawString(label, nrmFont3a, Brushes.Black, New Rectangle(40, y, 300, 22), sf)
                             e.Graphics.DrawString(":", nrmFont3a, Brushes.Black, New Rectangle(340, y, 10, 22), sf)
-                            e.Graphics.DrawString(nilai, nrmFont3a, Brushes.Black, New Rectangle(355, y, 430, 22), If(kanan, sfr, sf))
+                            e.Graphics.DrawString(nilai, nrmFont3a, Brushes.Black, New Rectangle(355, y, If(kanan, 200, 430), 22), If(kanan, sfr, sf))
                             y += 22
                         End Sub
             Dim Judul = Sub(teks As String)
                             y += 10
-                            e.Graphics.DrawString(teks, pgFont3a, Brushes.Black, New Rectangle(20, y, 788, 22), sf)
+                            e.Graphics.DrawString(teks, pgFont3a, Brushes.Black, New Rectangle(25, y, 783, 22), sf)
                             e.Graphics.DrawLine(p1, 20, y + 22, 808, y + 22)
                             y += 26
                         End Sub
@@ -686,7 +685,7 @@ Partial Public Class FormulirI2
                 e.Graphics.DrawString("Jumlah Bruto (Rp)", pgFont3a, Brushes.Black, New Rectangle(430, y, 150, 22), sfc)
                 e.Graphics.DrawString("Tarif (%)", pgFont3a, Brushes.Black, New Rectangle(580, y, 80, 22), sfc)
                 e.Graphics.DrawString("PPh (Rp)", pgFont3a, Brushes.Black, New Rectangle(660, y, 148, 22), sfc)
-                Dim yAwal As Integer = y
+                Dim yAwal As Integer = y - 4
                 y += 22
                 For Each Dtl As DetilBuktiPotongA In BpA.DetilBp
                     e.Graphics.DrawLine(p1, 20, y, 808, y)

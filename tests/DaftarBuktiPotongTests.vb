@@ -1,0 +1,202 @@
+Imports PPh42.eSPT
+Imports PPh42.eSPT.PPh42
+
+''' <summary>
+''' Daftar Bukti Pemotongan (FormulirI2) on a new SPT for March 2021, driven through its own
+''' buttons; slips are entered through PilihanBp and the Bp4 and Bp9 forms that its buttons open.
+''' </summary>
+Public Class DaftarBuktiPotongTests
+
+    Public Sub New()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("id-ID")
+    End Sub
+
+    ''' <summary>
+    ''' A database brought to 1.0.1 and its rates read, as Main does on connecting, and a new SPT
+    ''' made as BuatSpt makes revision 0: header, induk and the attachments 2, 13 and 18.
+    ''' </summary>
+    Private Shared Sub SptBaru()
+        Utility.ACCESS_FILE_PATH = TestDb.NewDatabase()
+        Using usr As New DataAccess.Users(Utility.ACCESS_FILE_PATH)
+            usr.Open() : usr.PatchDbV101() : usr.Close()
+        End Using
+        Global.PPh42.eSPT.My.MyProject.Forms.Main.LoadTarifPPh42()
+        Utility.PROFILE_WP = New DataTemplate.ProfileWajibPajak With {.Npwp = "012345674000000", .NpwpBp = "012345674000000", .NamaBp = "PT PEMOTONG"}
+        Dim hdr As New DataTemplate.HeaderSpt With {.ThnPjk = 2021, .MasaPjk = 3, .RevNo = 0, .JnsSpt = DataTemplate.HeaderSpt.UnifiedJnsSpt.Normal}
+        Using da As New DataAccess.HeaderSpt(Utility.ACCESS_FILE_PATH), di As New DataAccess.PPh42.IndukSpt(Utility.ACCESS_FILE_PATH), dl As New DataAccess.PPh42.LampiranSpt(Utility.ACCESS_FILE_PATH)
+            da.Open() : di.Open() : dl.Open()
+            da.CreateSpt(hdr)
+            hdr = da.GetHeaderSpt(hdr.JnsSpt, hdr.ThnPjk, hdr.MasaPjk, hdr.RevNo)
+            di.SimpanInduk(New DataTemplate.PPh42.IndukSpt With {.IdSpt = CInt(hdr.Id)})
+            For Each kode In {2, 13, 18}
+                Dim lmp As New DataTemplate.PPh42.LampiranSpt With {.IdFormulir = CStr(kode), .DtlDeposito = New List(Of DataTemplate.PPh42.LampiranSptDepositoDtl)}
+                If kode = 18 Then
+                    For i = 29 To 32
+                        lmp.DtlDeposito.Add(New DataTemplate.PPh42.LampiranSptDepositoDtl With {.IdJenisPenghasilan = CStr(i)})
+                    Next
+                End If
+                dl.CreateLampiranSpt(lmp, hdr.Id)
+            Next
+            da.Close() : di.Close() : dl.Close()
+        End Using
+        Utility.SESSION_SPT = hdr
+    End Sub
+
+    ''' <summary>
+    ''' Clicks the button while a timer works every modal form the click opens: PilihanBp gets the
+    ''' slip type, a slip form is filled and saved by isi, the folder dialog gets folder, and each
+    ''' message box is answered Yes (or OK) with its caption kept. A form still open after its
+    ''' turn is cancelled, so a failed save ends the click. Waits for pesanMin captions.
+    ''' </summary>
+    Private Shared Function Klik(btn As Button, Optional jenis As Integer = 0, Optional isi As Action(Of Form) = Nothing,
+                                 Optional folder As String = Nothing, Optional pesanMin As Integer = 0) As List(Of String)
+        Dim pesan As New List(Of String)
+        Dim dikerjakan As New HashSet(Of Form)
+        Using t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   For Each m As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                       If Not m.Modal OrElse Not m.Visible OrElse Not dikerjakan.Add(m) Then Continue For
+                                       Dim p = TryCast(m, PilihanBp)
+                                       If p IsNot Nothing Then
+                                           If jenis = 4 Then p.Bp4.Checked = True Else p.Bp9.Checked = True
+                                           p.BeginInvoke(New MethodInvoker(Sub()
+                                                                               p.Button1.PerformClick()
+                                                                               If p.DialogResult = DialogResult.None Then p.DialogResult = DialogResult.Cancel
+                                                                           End Sub))
+                                       ElseIf TypeOf m Is Bp4 OrElse TypeOf m Is Bp9 Then
+                                           m.BeginInvoke(New MethodInvoker(Sub()
+                                                                               isi(m)
+                                                                               If m.DialogResult = DialogResult.None Then m.DialogResult = DialogResult.Cancel
+                                                                           End Sub))
+                                       ElseIf m.Text = "Browse For Folder" Then
+                                           ' Mono's folder dialog form keeps its FolderBrowserDialog in "owner".
+                                           Dim fbd = CType(m.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m), FolderBrowserDialog)
+                                           fbd.SelectedPath = folder
+                                           m.DialogResult = DialogResult.OK
+                                       Else
+                                           pesan.Add(m.Text)
+                                           m.DialogResult = DialogResult.Yes
+                                       End If
+                                   Next
+                               End Sub
+            t.Start()
+            btn.PerformClick()
+            Dim batas = Now.AddSeconds(30)
+            Do While pesan.Count < pesanMin AndAlso Now < batas
+                Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            Loop
+        End Using
+        Return pesan
+    End Function
+
+    Private Shared Sub IsiBp4(m As Form)
+        Dim f = DirectCast(m, Bp4)
+        f.A1.Text = "BP4-001" : f.A2.Text = "240000001000000" : f.A5.Text = "PENERIMA HADIAH" : f.A6.Text = "JAKARTA"
+        f.Button4.PerformClick()
+        f.TextBox1.Text = "MOBIL" : f.TextBox2.Text = "10000000" : f.TextBox4.Text = "2500000"
+        f.Button5.PerformClick()
+        f.Button1.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Face value 100,000,000 at 5 %, bought at 98,000,000 and sold at 99,000,000: Diskonto
+    ''' 1,000,000 + Bunga 5,000,000 = Bruto 6,000,000, PPh 15 % = 900,000.
+    ''' </summary>
+    Private Shared Sub IsiBp9(m As Form)
+        Dim f = DirectCast(m, Bp9)
+        f.A1.Text = "BP9-001" : f.A2.Text = "240000002000000" : f.A5.Text = "PEMEGANG OBLIGASI" : f.A6.Text = "BANDUNG"
+        f.A7.Text = "ORI 015" : f.A8.Text = "ORI015" : f.A9.Text = "100000000" : f.A10.Text = "5"
+        f.A11.Text = "15102021" : f.A12.Text = "01012021" : f.A13.Text = "10032021"
+        f.A14.Text = "98000000" : f.A15.Text = "99000000"
+        f.Button1.PerformClick()
+    End Sub
+
+    Private Shared Function Pilih(f As FormulirI2, nomor As String) As Integer
+        f.DataGridView1.ClearSelection()
+        Dim baris = f.DataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Nomor").Value) = nomor)
+        baris.Selected = True
+        Return CInt(baris.Cells("IdBp").Value)
+    End Function
+
+    Private Shared Function Nomor(f As FormulirI2) As String()
+        Return f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Nomor").Value)).OrderBy(Function(s) s).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub SlipsAreAddedExportedEditedFoundAndDeleted()
+        SptBaru()
+        Using f As New FormulirI2
+            f.Show()
+            Assert.Equal({"Info"}, Klik(f.Button1, 4, AddressOf IsiBp4))
+            Assert.Equal({"Info"}, Klik(f.Button1, 9, AddressOf IsiBp9))
+            Assert.Equal({"BP4-001", "BP9-001"}, Nomor(f))
+
+            Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+            IO.Directory.CreateDirectory(folder)
+            Assert.Equal({"Info"}, Klik(f.Button6, folder:=folder, pesanMin:=1))
+            ' The program joins the names with backslashes, as Windows paths.
+            Dim berkas = folder & "\" & "\DaftarBupotExpor"
+            Assert.Equal("240000001000000;PENERIMA HADIAH;JAKARTA;BP4-001;01/03/2021;MOBIL;10000000;2500000;012345674000000;PT PEMOTONG;",
+                         IO.File.ReadAllLines(berkas & "F113309.csv")(1))
+            Assert.Equal("240000002000000;PEMEGANG OBLIGASI;BANDUNG;BP9-001;01/03/2021;ORI 015;100000000;ORI015;5;15/10/2021;01/01/2021;10/03/2021;98000000;99000000;1000000;5000000;6000000;900000;012345674000000;PT PEMOTONG;",
+                         IO.File.ReadAllLines(berkas & "F113317.csv")(1))
+            Assert.False(IO.File.Exists(berkas & "F113310.csv"))
+            IO.File.Delete(berkas & "F113309.csv") : IO.File.Delete(berkas & "F113317.csv") : IO.Directory.Delete(folder)
+
+            ' Sold well below cost: Diskonto -8,000,000 + Bunga 5,000,000 gives a negative Bruto and PPh 0.
+            Dim IdBp9 = Pilih(f, "BP9-001")
+            Assert.Equal({"Info"}, Klik(f.Button2, isi:=Sub(m)
+                                                           DirectCast(m, Bp9).A15.Text = "90000000"
+                                                           DirectCast(m, Bp9).Button1.PerformClick()
+                                                       End Sub))
+            Using da As New DataAccess.PPh42.BuktiPotong(Utility.ACCESS_FILE_PATH)
+                da.Open()
+                Dim bp = da.GetBpB(IdBp9)
+                Assert.Equal({-8000000.0, 5000000, -3000000, 0}, {bp.Diskonto, bp.Bunga, bp.JumlahBruto, bp.JumlahPPh})
+                da.Close()
+            End Using
+
+            f.TextBox1.Text = "BP9"
+            Klik(f.Button4)
+            Assert.Equal({"BP9-001"}, Nomor(f))
+            f.TextBox1.Text = ""
+            Klik(f.Button4)
+
+            Pilih(f, "BP4-001")
+            Assert.Equal({"Konfirmasi", "Info"}, Klik(f.Button3))
+            Assert.Equal({"BP9-001"}, Nomor(f))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CetakDrawsOnePagePerSelectedSlip()
+        SptBaru()
+        Using f As New FormulirI2
+            f.Show()
+            Klik(f.Button1, 4, AddressOf IsiBp4)
+            Klik(f.Button1, 9, AddressOf IsiBp9)
+            For Each r As DataGridViewRow In f.DataGridView1.Rows
+                r.Selected = True
+            Next
+            Assert.Empty(Klik(f.Button5))
+
+            ' No printer here, so the pages are drawn as a print controller draws them: PrintPage
+            ' on the preview's document until HasMorePages is False.
+            Dim ppd = Global.PPh42.eSPT.My.MyProject.Forms.Main.MdiChildren.OfType(Of MyPrintPreviewDialog).Single()
+            Dim onPrintPage = GetType(Printing.PrintDocument).GetMethod("OnPrintPage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim halaman = 0
+            Using bmp As New Bitmap(850, 1300), g = Graphics.FromImage(bmp)
+                Dim e As Printing.PrintPageEventArgs
+                Do
+                    e = New Printing.PrintPageEventArgs(g, New Rectangle(0, 0, 850, 1300), New Rectangle(0, 0, 850, 1300), ppd.Document.DefaultPageSettings)
+                    onPrintPage.Invoke(ppd.Document, {e})
+                    halaman += 1
+                Loop While e.HasMorePages AndAlso halaman < 5
+            End Using
+            Assert.Equal(2, halaman)
+            ppd.Dispose()
+        End Using
+    End Sub
+
+End Class
