@@ -212,9 +212,9 @@ Partial Class Bp9
         Me.Label8.Location = New System.Drawing.Point(16, 242)
         Me.Label8.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(193, 17)
+        Me.Label8.Size = New System.Drawing.Size(123, 17)
         Me.Label8.TabIndex = 37
-        Me.Label8.Text = "Tingkat Bunga (% per tahun)"
+        Me.Label8.Text = "Tingkat Bunga (%)"
         '
         'A11
         '
