@@ -137,7 +137,7 @@ Public Class LaporSpt
             _idFormulir(1) = 14
             _idFormulir(2) = 15
             _idFormulir(3) = 16
-            DbBuktiPotong.GetSumBpA(_sumBpPPh, _SumBpBruto, IdSptSelected, _idFormulir)
+            DbBuktiPotong.GetSumBpA(_SumBpBruto, _sumBpPPh, IdSptSelected, _idFormulir)
 
             Select Case HDR.JnsSpt
                 Case 0  'PPh42

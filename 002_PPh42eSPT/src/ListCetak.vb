@@ -903,9 +903,8 @@ Public Class ListCetak
             e.Graphics.DrawString("Tanda Tangan & Cap", nrmFont2, Brushes.Black, New PointF(23 + 10, 1114 + 23 + 2))
 
             e.Graphics.DrawString("Tanggal", nrmFont2, Brushes.Black, New PointF(312 + 23 + 10 + 8, 1140 - 1 + 5))
-            ' Only the first 8 characters, after removing any "/", reach the boxes. CType throws
-            ' if Data(91) cannot be converted to Integer.
-            Dim str4 As String = pph42Induk.A91.ToString.PadLeft(4, "0"c) + "20" + CType(pph42Induk.Data(91), Integer).ToString.PadLeft(7, "0"c)
+            ' Only the first 8 characters, after removing any "/", reach the boxes: ddMMyyyy.
+            Dim str4 As String = pph42Induk.A91
             charHeight2 = 19
             h2 = 0
             While (h2 < 8)

@@ -508,7 +508,7 @@ Public Class ImporBp
                 DtlBp.IdJenisPenghasilan = 11
                 DtlBp.Uraian = "Bukan Saham Pendiri"
                 DtlBp.Bruto = r(6)
-                DtlBp.Tarif = TARIF42.SahamPendiri
+                DtlBp.Tarif = TARIF42.SahamBukanPendiri
                 DtlBp.PPh = Math.Floor(DtlBp.Bruto * DtlBp.Tarif / 100)
                 Tpl.DetilBp.Add(DtlBp)
                 tmpBruto += DtlBp.Bruto
