@@ -1,8 +1,8 @@
 #Region "Imports"
 
 Imports DataTemplate.HeaderSpt
-Imports DataTemplate.SuratSetoranPajak
-Imports DataTemplate.Pemindahbukuan
+Imports DataTemplate.SSP
+Imports DataTemplate.Pbk
 Imports DataTemplate.ProfileWajibPajak
 Imports DataTemplate.PPh42.IndukSpt
 Imports DataTemplate.PPh42.BuktiPotongA
@@ -137,7 +137,7 @@ Public Class LaporSpt
             _idFormulir(1) = 14
             _idFormulir(2) = 15
             _idFormulir(3) = 16
-            DbBuktiPotong.GetSumBpA(_sumBpPPh, _SumBpBruto, IdSptSelected, _idFormulir)
+            DbBuktiPotong.GetSumBpA(_SumBpBruto, _sumBpPPh, IdSptSelected, _idFormulir)
 
             Select Case HDR.JnsSpt
                 Case 0  'PPh42
