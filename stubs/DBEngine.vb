@@ -7,7 +7,7 @@ Namespace Global.Microsoft.Office.Interop.Access.Dao
             Using cn As New System.Data.OleDb.OleDbConnection("Data Source=" & SrcName)
                 cn.Open()
                 Using cmd As New System.Data.OleDb.OleDbCommand("VACUUM INTO @dst", cn)
-                    cmd.Parameters.AddWithValue("@dst", DstName)
+                    cmd.Parameters.AddWithValue("@dst", DstName.Replace("\"c, System.IO.Path.DirectorySeparatorChar))
                     cmd.ExecuteNonQuery()
                 End Using
             End Using
