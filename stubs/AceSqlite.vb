@@ -2,13 +2,13 @@
 ' SQLite database here, reached through Mono.Data.Sqlite. The Jet SQL the program runs is handed on
 ' with the Jet behaviours it relies on: @names bind by position onto the distinct names in the order
 ' they first appear, SELECT @@IDENTITY, "&" joining strings, a table-qualified column in
-' UPDATE ... SET, ALTER COLUMN changing a column's type, FORMAT(date, pattern). Dates the program
-' writes as dd/MM/yyyy text come back as dates; Long Integer columns and counts come back as Integer.
+' UPDATE ... SET, ALTER COLUMN changing a column's type, FORMAT(date, pattern) on the dd/MM/yyyy
+' text dates of the empty database's script; Long Integer columns and counts come back as Integer.
 Namespace Global.System.Data.OleDb
 
     Friend Class AceSqlite
         Private Shared formatRegistered As Boolean
-        Private Shared ReadOnly dateFormats As String() = {"d/M/yyyy", "d/M/yyyy H:mm:ss", "yyyy-MM-dd", "yyyy-MM-dd HH:mm:ss", "yyyy-MM-dd HH:mm:ss.FFFFFFF"}
+        Private Shared ReadOnly dateFormats As String() = {"d/M/yyyy"}
         Private ReadOnly cn As Mono.Data.Sqlite.SqliteConnection
 
         Friend Sub New(ByVal path As String)
@@ -51,7 +51,7 @@ Namespace Global.System.Data.OleDb
                 While r.Read()
                     Dim vals(n - 1) As Object
                     For c As Integer = 0 To n - 1
-                        vals(c) = ReadValue(r, c)
+                        vals(c) = r.GetValue(c)
                     Next
                     rows.Add(vals)
                 End While
@@ -72,21 +72,6 @@ Namespace Global.System.Data.OleDb
                 Next
             End Using
             Return table
-        End Function
-
-        ''' <summary>
-        ''' A DATETIME column holding dd/MM/yyyy text (as the program writes dates) is read as a date.
-        ''' </summary>
-        Private Shared Function ReadValue(ByVal r As Mono.Data.Sqlite.SqliteDataReader, ByVal c As Integer) As Object
-            Try
-                Return r.GetValue(c)
-            Catch ex As FormatException
-                Dim text As String = r.GetString(c)
-                Dim d As Date
-                If ToDate(text, d) Then Return d
-                If text = "" Then Return DBNull.Value
-                Return text
-            End Try
         End Function
 
         ''' <summary>
