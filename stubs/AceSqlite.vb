@@ -8,11 +8,10 @@ Namespace Global.System.Data.OleDb
 
     Friend Class AceSqlite
         Private Shared formatRegistered As Boolean
-        Private Shared ReadOnly dateFormats As String() = {"d/M/yyyy"}
         Private ReadOnly cn As Mono.Data.Sqlite.SqliteConnection
 
         Friend Sub New(ByVal path As String)
-            SyncLock dateFormats
+            SyncLock GetType(AceSqlite)
                 If Not formatRegistered Then Mono.Data.Sqlite.SqliteFunction.RegisterFunction(GetType(JetFormat))
                 formatRegistered = True
             End SyncLock
@@ -23,10 +22,6 @@ Namespace Global.System.Data.OleDb
         Friend Sub Close()
             cn.Dispose()
         End Sub
-
-        Friend Shared Function ToDate(ByVal text As String, ByRef value As Date) As Boolean
-            Return Date.TryParseExact(text, dateFormats, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, value)
-        End Function
 
         Friend Function Execute(ByVal sql As String, ByVal values As List(Of Object)) As Integer
             Dim alter As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(sql, "^\s*ALTER\s+TABLE\s+\[?(\w+)\]?\s+ALTER\s+COLUMN\s+\[?(\w+)\]?\s+(.+?)\s*$", Text.RegularExpressions.RegexOptions.IgnoreCase)
@@ -210,7 +205,7 @@ Namespace Global.System.Data.OleDb
     End Class
 
     ''' <summary>
-    ''' Jet's FORMAT for a date: FORMAT(TglSsp, 'dd/MM/yyyy').
+    ''' Jet's FORMAT for a date (dd/MM/yyyy text here): FORMAT(TglSsp, 'dd/MM/yyyy').
     ''' </summary>
     <Mono.Data.Sqlite.SqliteFunction(Name:="FORMAT", Arguments:=2, FuncType:=Mono.Data.Sqlite.FunctionType.Scalar)>
     Friend Class JetFormat
@@ -218,7 +213,7 @@ Namespace Global.System.Data.OleDb
 
         Public Overrides Function Invoke(ByVal args() As Object) As Object
             Dim d As Date
-            If TypeOf args(0) Is String AndAlso AceSqlite.ToDate(CStr(args(0)), d) Then Return d.ToString(CStr(args(1)))
+            If TypeOf args(0) Is String AndAlso Date.TryParseExact(CStr(args(0)), "d/M/yyyy", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, d) Then Return d.ToString(CStr(args(1)))
             Return args(0)
         End Function
     End Class
