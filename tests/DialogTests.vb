@@ -33,6 +33,17 @@ Public Class DialogTests
         Return pesan.ToArray()
     End Function
 
+    Private Shared Function JumlahKjs() As Integer
+        Using rf As New DataAccess.Referensi(Utility.ACCESS_FILE_PATH)
+            rf.Open()
+            Try
+                Return rf.GetKjs("411128").Rows.Count
+            Finally
+                rf.Close()
+            End Try
+        End Using
+    End Function
+
     Private Shared Function LoginValid(ByVal pwd As String) As Boolean
         Using usr As New DataAccess.Users(Utility.ACCESS_FILE_PATH)
             usr.Open()
@@ -98,6 +109,8 @@ Public Class DialogTests
             End Using
         End Using
         Dim ukuranAwal = New IO.FileInfo(Utility.ACCESS_FILE_PATH).Length
+        Dim barisAwal = JumlahKjs()
+        Assert.True(barisAwal > 0)
 
         Using f As New Compact
             f.Show()
@@ -105,6 +118,7 @@ Public Class DialogTests
         End Using
 
         Assert.True(New IO.FileInfo(Utility.ACCESS_FILE_PATH).Length < ukuranAwal)
+        Assert.Equal(barisAwal, JumlahKjs())
         Assert.True(LoginValid("admin"))
     End Sub
 
