@@ -7,7 +7,15 @@ Public Class EmptyDatabaseTests
         usr.Open()
         Assert.True(usr.LoginValid("admin", "admin"))
         Assert.Equal("1.0.0", usr.GetVersionDb())
-        usr.PatchDbV101()
+        usr.Close()
+
+        ' Main runs its version check after the login.
+        Using main As New PPh42.eSPT.Main
+            PPh42.eSPT.Utility.ACCESS_FILE_PATH = file
+            GetType(PPh42.eSPT.Main).GetMethod("CekVersiDb", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, Nothing)
+        End Using
+
+        usr.Open()
         Assert.Equal("1.0.1", usr.GetVersionDb())
         usr.Close()
 
