@@ -128,8 +128,8 @@ Partial Public Class FormulirI1
         End If
 
         If A89.Text.Trim() = "" Then
-            ' Tab 5 holds the signer fields, so the user is taken to the field that failed.
-            TabControl1.SelectedIndex = 5
+            ' The fifth tab (index 4) holds the signer fields, so the user is taken to the field that failed.
+            TabControl1.SelectedIndex = 4
             A89.SelectAll()
             A89.Focus()
             Utility.ShowWarning("Nama Penandatangan SPT wajib diisi !")
@@ -137,7 +137,7 @@ Partial Public Class FormulirI1
         End If
 
         If Not Utility.IsNPWPValid(A90.Text, "", "") Then
-            TabControl1.SelectedIndex = 5
+            TabControl1.SelectedIndex = 4
             A90.SelectAll()
             A90.Focus()
             Utility.ShowWarning("NPWP Penandatangan SPT tidak valid !")
@@ -146,7 +146,7 @@ Partial Public Class FormulirI1
 
         ' After trimming, "/  /" is what the date box holds when no digits have been typed.
         If A91.Text.Trim() = "/  /" Then
-            TabControl1.SelectedIndex = 5
+            TabControl1.SelectedIndex = 4
             Utility.ShowWarning("Tanggal tidak boleh kosong !")
             A91.SelectAll()
             A91.Focus()

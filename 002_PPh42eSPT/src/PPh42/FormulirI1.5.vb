@@ -84,8 +84,10 @@ Partial Public Class FormulirI1
             ' A65.
             dr.GetSumBrutoPPhBpBungaDepositoSbiJasaGiro(bruto4, pph4, SESSION_SPT.Id, "4")
 
-            ' Every detail line is added to the attachment totals A1 and A2, including lines whose
-            ' type is not 29 to 32. Those other lines keep their stored values.
+            ' The attachment totals A1 and A2 start from 0 and every detail line is added to them,
+            ' including lines whose type is not 29 to 32. Those other lines keep their stored values.
+            DtlDeposito.A1 = 0
+            DtlDeposito.A2 = 0
             For idx As Integer = 0 To DtlDeposito.DtlDeposito.Count - 1
 
                 Select Case DtlDeposito.DtlDeposito(idx).IdJenisPenghasilan
