@@ -181,20 +181,8 @@ Public Class DaftarBuktiPotongTests
             Next
             Assert.Empty(Klik(f.Button5))
 
-            ' No printer here, so the pages are drawn as a print controller draws them: PrintPage
-            ' on the preview's document until HasMorePages is False.
             Dim ppd = Global.PPh42.eSPT.My.MyProject.Forms.Main.MdiChildren.OfType(Of MyPrintPreviewDialog).Single()
-            Dim onPrintPage = GetType(Printing.PrintDocument).GetMethod("OnPrintPage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            Dim halaman = 0
-            Using bmp As New Bitmap(850, 1300), g = Graphics.FromImage(bmp)
-                Dim e As Printing.PrintPageEventArgs
-                Do
-                    e = New Printing.PrintPageEventArgs(g, New Rectangle(0, 0, 850, 1300), New Rectangle(0, 0, 850, 1300), ppd.Document.DefaultPageSettings)
-                    onPrintPage.Invoke(ppd.Document, {e})
-                    halaman += 1
-                Loop While e.HasMorePages AndAlso halaman < 5
-            End Using
-            Assert.Equal(2, halaman)
+            Assert.Equal(2, Sesi.JumlahHalaman(ppd.Document))
             ppd.Dispose()
         End Using
     End Sub
