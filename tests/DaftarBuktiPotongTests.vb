@@ -12,37 +12,6 @@ Public Class DaftarBuktiPotongTests
     End Sub
 
     ''' <summary>
-    ''' A database brought to 1.0.1 and its rates read, as Main does on connecting, and a new SPT
-    ''' made as BuatSpt makes revision 0: header, induk and the attachments 2, 13 and 18.
-    ''' </summary>
-    Private Shared Sub SptBaru()
-        Utility.ACCESS_FILE_PATH = TestDb.NewDatabase()
-        Using usr As New DataAccess.Users(Utility.ACCESS_FILE_PATH)
-            usr.Open() : usr.PatchDbV101() : usr.Close()
-        End Using
-        Global.PPh42.eSPT.My.MyProject.Forms.Main.LoadTarifPPh42()
-        Utility.PROFILE_WP = New DataTemplate.ProfileWajibPajak With {.Npwp = "012345674000000", .NpwpBp = "012345674000000", .NamaBp = "PT PEMOTONG"}
-        Dim hdr As New DataTemplate.HeaderSpt With {.ThnPjk = 2021, .MasaPjk = 3, .RevNo = 0, .JnsSpt = DataTemplate.HeaderSpt.UnifiedJnsSpt.Normal}
-        Using da As New DataAccess.HeaderSpt(Utility.ACCESS_FILE_PATH), di As New DataAccess.PPh42.IndukSpt(Utility.ACCESS_FILE_PATH), dl As New DataAccess.PPh42.LampiranSpt(Utility.ACCESS_FILE_PATH)
-            da.Open() : di.Open() : dl.Open()
-            da.CreateSpt(hdr)
-            hdr = da.GetHeaderSpt(hdr.JnsSpt, hdr.ThnPjk, hdr.MasaPjk, hdr.RevNo)
-            di.SimpanInduk(New DataTemplate.PPh42.IndukSpt With {.IdSpt = CInt(hdr.Id)})
-            For Each kode In {2, 13, 18}
-                Dim lmp As New DataTemplate.PPh42.LampiranSpt With {.IdFormulir = CStr(kode), .DtlDeposito = New List(Of DataTemplate.PPh42.LampiranSptDepositoDtl)}
-                If kode = 18 Then
-                    For i = 29 To 32
-                        lmp.DtlDeposito.Add(New DataTemplate.PPh42.LampiranSptDepositoDtl With {.IdJenisPenghasilan = CStr(i)})
-                    Next
-                End If
-                dl.CreateLampiranSpt(lmp, hdr.Id)
-            Next
-            da.Close() : di.Close() : dl.Close()
-        End Using
-        Utility.SESSION_SPT = hdr
-    End Sub
-
-    ''' <summary>
     ''' Clicks the button while a timer works every modal form the click opens: PilihanBp gets the
     ''' slip type, a slip form is filled and saved by isi, the folder dialog gets folder, and each
     ''' message box is answered Yes (or OK) with its caption kept. A form still open after its
@@ -125,7 +94,7 @@ Public Class DaftarBuktiPotongTests
 
     <Fact>
     Public Sub SlipsAreAddedExportedEditedFoundAndDeleted()
-        SptBaru()
+        Sesi.BukaSptBaru(3)
         Using f As New FormulirI2
             f.Show()
             Assert.Equal({"Info"}, Klik(f.Button1, 4, AddressOf IsiBp4))
@@ -171,7 +140,7 @@ Public Class DaftarBuktiPotongTests
 
     <Fact>
     Public Sub CetakDrawsOnePagePerSelectedSlip()
-        SptBaru()
+        Sesi.BukaSptBaru(3)
         Using f As New FormulirI2
             f.Show()
             Klik(f.Button1, 4, AddressOf IsiBp4)

@@ -11,28 +11,6 @@ Public Class DialogTests
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("id-ID")
     End Sub
 
-    ''' <summary>
-    ''' Clicks the button while a timer closes every message box the click opens, and gives back
-    ''' their captions (Perhatian, Info or Error).
-    ''' </summary>
-    Private Shared Function Klik(ByVal btn As Button) As String()
-        Dim pesan As New List(Of String)
-        Dim dialog = btn.FindForm()
-        Using t As New Timer With {.Interval = 100}
-            AddHandler t.Tick, Sub()
-                                   For Each m As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       If m IsNot dialog AndAlso m.Modal Then
-                                           pesan.Add(m.Text)
-                                           m.Close()
-                                       End If
-                                   Next
-                               End Sub
-            t.Start()
-            btn.PerformClick()
-        End Using
-        Return pesan.ToArray()
-    End Function
-
     Private Shared Function JumlahKjs() As Integer
         Using rf As New DataAccess.Referensi(Utility.ACCESS_FILE_PATH)
             rf.Open()

@@ -10,47 +10,6 @@ Public Class IndukSptTests
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("id-ID")
     End Sub
 
-    ''' <summary>
-    ''' Clicks the button while a timer closes every message box the click opens, and gives back
-    ''' their captions.
-    ''' </summary>
-    Private Shared Function Klik(ByVal btn As Button) As String()
-        Dim pesan As New List(Of String)
-        Dim form = btn.FindForm()
-        Using t As New Timer With {.Interval = 100}
-            AddHandler t.Tick, Sub()
-                                   For Each m As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       If m IsNot form AndAlso m.Modal Then
-                                           pesan.Add(m.Text)
-                                           m.Close()
-                                       End If
-                                   Next
-                               End Sub
-            t.Start()
-            btn.PerformClick()
-        End Using
-        Return pesan.ToArray()
-    End Function
-
-    ''' <summary>Menu SPT > Buat SPT Baru for January 2021, revision 0.</summary>
-    Private Shared Sub BuatSptBaru()
-        Utility.ACCESS_FILE_PATH = TestDb.NewDatabase()
-        ' Koneksi Database patches the empty database to 1.0.1 first.
-        Using usr As New DataAccess.Users(Utility.ACCESS_FILE_PATH)
-            usr.Open()
-            usr.PatchDbV101()
-        End Using
-        Utility.PROFILE_WP = New DataTemplate.ProfileWajibPajak With {.Npwp = "012345674000000", .Nama = "PT CONTOH",
-            .NamaSpt = "BUDI", .NpwpSpt = "012345674000000"}
-        Utility.TARIF42 = New Tarif
-        Using f As New BuatSpt
-            f.Show()
-            f.TextBox1.Text = "2021"
-            f.ComboBox1.SelectedIndex = 0
-            Assert.Equal({"Info"}, Klik(f.Button1))
-        End Using
-    End Sub
-
     ''' <summary>What the user does on leaving a box: the box's own Leave handlers run.</summary>
     Private Shared Sub Isi(ByVal kotak As TextBox, ByVal teks As String)
         kotak.Text = teks
@@ -66,7 +25,7 @@ Public Class IndukSptTests
 
     <Fact>
     Public Sub SimpanSavesTheRowsPPhAndTheTotals()
-        BuatSptBaru()
+        Sesi.BukaSptBaru()
         Using f As New PPh42.eSPT.PPh42.FormulirI1
             f.Show()
             Isi(f.A1, "1000000")
@@ -89,7 +48,7 @@ Public Class IndukSptTests
 
     <Fact>
     Public Sub SimpanWithoutASignerNameWarnsOnTheSignerTab()
-        BuatSptBaru()
+        Sesi.BukaSptBaru()
         Using f As New PPh42.eSPT.PPh42.FormulirI1
             f.Show()
             f.A89.Text = ""
@@ -100,7 +59,7 @@ Public Class IndukSptTests
 
     <Fact>
     Public Sub ResyncTwiceGivesTheSameDepositTotalsAsOnce()
-        BuatSptBaru()
+        Sesi.BukaSptBaru()
         ' A deposit interest slip (Bp5, in the country) on attachment 2, as Bp5 saves it.
         Using da As New DataAccess.PPh42.LampiranSpt(Utility.ACCESS_FILE_PATH), bp As New DataAccess.PPh42.BuktiPotong(Utility.ACCESS_FILE_PATH)
             da.Open()

@@ -2,7 +2,7 @@ Imports PPh42.eSPT
 
 ''' <summary>
 ''' What the program does before a job starts: a fresh empty database logged into (patched to
-''' 1.0.1, rates loaded), a profile, and a new SPT made through BuatSpt.
+''' 1.0.1, rates loaded), a profile, and a new SPT of 2021 made through BuatSpt.
 ''' </summary>
 Public Module Sesi
     Public Sub BukaSptBaru(Optional ByVal masa As Integer = 1)
@@ -11,7 +11,7 @@ Public Module Sesi
         Using usr As New DataAccess.Users(Utility.ACCESS_FILE_PATH), prf As New DataAccess.ProfileWajibPajak(Utility.ACCESS_FILE_PATH)
             usr.Open()
             usr.PatchDbV101()
-            Utility.PROFILE_WP = New DataTemplate.ProfileWajibPajak With {.Npwp = "013456789012000", .Nama = "PT CONTOH", .NpwpSpt = "013456789012000", .NamaSpt = "BUDI"}
+            Utility.PROFILE_WP = New DataTemplate.ProfileWajibPajak With {.Npwp = "012345674000000", .Nama = "PT CONTOH", .NpwpSpt = "012345674000000", .NamaSpt = "BUDI", .NpwpBp = "012345674000000", .NamaBp = "PT PEMOTONG"}
             prf.Open()
             prf.InsertProfile(Utility.PROFILE_WP)
             usr.Close()
@@ -20,7 +20,7 @@ Public Module Sesi
         Global.PPh42.eSPT.My.MyProject.Forms.Main.LoadTarifPPh42()
         Using f As New BuatSpt
             f.Show()
-            f.TextBox1.Text = "2026"
+            f.TextBox1.Text = "2021"
             f.ComboBox1.SelectedIndex = masa - 1
             Assert.Equal({"Info"}, Klik(f.Button1))
         End Using
