@@ -33,6 +33,9 @@ Public Class BuatSpt
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
+            ' Main shows the one default instance each time, so a copy thread of an earlier
+            ' opening must not keep a later revision 0 from closing the dialog.
+            ThreadNewSpt = Nothing
             If CreateNewSPT() Then
                 ' A running copy thread means the dialog is closed later by doProcessDone, not
                 ' here.
