@@ -1,0 +1,249 @@
+Imports PPh42.eSPT
+Imports PPh42.eSPT.PPh42
+
+''' <summary>
+''' Main's Utility menu (Setting Tarif, Lawan Transaksi, Impor Bukti Potong, Impor Data
+''' Pembayaran) and the slip forms of Daftar Bukti Pemotongan, driven through their own buttons.
+''' </summary>
+Public Class UtilityJobTests
+    Private Shared ReadOnly Flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+
+    ''' <summary>
+    ''' Clicks the button while a timer works every modal form the click opens: PilihanBp gets the
+    ''' slip type jenis, a slip form is filled and saved by isi, the file dialog opens berkas, and
+    ''' each message box is answered Yes with its caption kept. Then waits until selesai holds.
+    ''' </summary>
+    Private Shared Function Klik(btn As Button, Optional jenis As String = Nothing, Optional isi As Action(Of Form) = Nothing,
+                                 Optional berkas As String = Nothing, Optional selesai As Func(Of Boolean) = Nothing) As List(Of String)
+        Dim pesan As New List(Of String)
+        Dim dikerjakan As New HashSet(Of Form)
+        Using t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   For Each m As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                       If Not m.Modal OrElse Not m.Visible OrElse Not dikerjakan.Add(m) Then Continue For
+                                       Dim owner = m.GetType().GetField("owner", Flags)?.GetValue(m)
+                                       If TypeOf m Is PilihanBp Then
+                                           DirectCast(m.Controls.Find(jenis, True).Single(), RadioButton).Checked = True
+                                           m.BeginInvoke(New MethodInvoker(Sub()
+                                                                               DirectCast(m, PilihanBp).Button1.PerformClick()
+                                                                               If m.DialogResult = DialogResult.None Then m.DialogResult = DialogResult.Cancel
+                                                                           End Sub))
+                                       ElseIf m.GetType().Name = jenis Then
+                                           m.BeginInvoke(New MethodInvoker(Sub()
+                                                                               isi(m)
+                                                                               If m.DialogResult = DialogResult.None Then m.DialogResult = DialogResult.Cancel
+                                                                           End Sub))
+                                       ElseIf TypeOf owner Is OpenFileDialog Then
+                                           ' Mono's file dialog: type the name and press its Open button.
+                                           GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(owner).Text = berkas
+                                           DirectCast(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(owner), Button).PerformClick()
+                                       Else
+                                           pesan.Add(m.Text)
+                                           m.DialogResult = DialogResult.Yes
+                                       End If
+                                   Next
+                               End Sub
+            t.Start()
+            btn.PerformClick()
+            Dim batas = Now.AddSeconds(60)
+            Do While selesai IsNot Nothing AndAlso Not selesai() AndAlso Now < batas
+                Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            Loop
+        End Using
+        Return pesan
+    End Function
+
+    ''' <summary>
+    ''' Types into the named box as a user does: it gets the focus, so leaving it later runs its
+    ''' Leave handler.
+    ''' </summary>
+    Private Shared Sub Ketik(m As Form, nama As String, teks As String)
+        Dim c = m.Controls.Find(nama, True).Single()
+        c.Focus()
+        c.Text = teks
+    End Sub
+
+    Private Shared Sub Tekan(m As Form, nama As String)
+        Dim b = DirectCast(m.Controls.Find(nama, True).Single(), Button)
+        b.Focus()
+        b.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' One worksheet row: strings as inline strings, numbers as values, Nothing as an empty cell.
+    ''' </summary>
+    Private Shared Function Baris(r As Integer, ParamArray isi() As Object) As String
+        Dim s = "<row r=""" & r & """>"
+        For i = 0 To isi.Length - 1
+            Dim ref = ChrW(65 + i) & r
+            If TypeOf isi(i) Is String Then
+                s &= "<c r=""" & ref & """ t=""inlineStr""><is><t>" & isi(i) & "</t></is></c>"
+            ElseIf isi(i) IsNot Nothing Then
+                s &= "<c r=""" & ref & """><v>" & CDbl(isi(i)).ToString(Globalization.CultureInfo.InvariantCulture) & "</v></c>"
+            End If
+        Next
+        Return s & "</row>"
+    End Function
+
+    Private Shared Function BukuBaru(names As String(), data As Dictionary(Of String, String)) As String
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "impor-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Xlsx.WriteWorkbook(file, names, names.Select(Function(n) Baris(3, "NPWP") & If(data.ContainsKey(n), data(n), "")).ToArray())
+        Return file
+    End Function
+
+    <Fact>
+    Public Sub SettingTarifSavesTheRateAndMainReadsItBack()
+        Sesi.BukaSptBaru()
+        Using f As New SettingTarif
+            f.Show()
+            Ketik(f, "A2", "25")
+            Assert.Equal({"Info"}, Klik(f.Button1).ToArray())
+        End Using
+        Assert.Equal(25.0, Utility.TARIF42.BungaDeposito)
+        Using da As New DataAccess.Referensi(Utility.ACCESS_FILE_PATH)
+            da.Open()
+            Dim r = da.GetListOfRefTarifPPh42().Rows(0)
+            Assert.Equal(25.0, CDbl(r("BungaDeposito")))
+            Assert.Equal(Utility.TARIF42.Undian, CDbl(r("Undian")))
+            da.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LawanTransaksiIsAddedEditedAndDeleted()
+        Sesi.BukaSptBaru()
+        Using f As New LawanTransaksi
+            f.Show()
+            Klik(f.Button1)
+            f.TbNpwp.Text = "240000001000000" : f.TbNama.Text = "pt mitra" : f.TbAlamat.Text = "jakarta"
+            Assert.Equal({"Info"}, Klik(f.Button5).ToArray())
+            Dim baris = Function() f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("npwp").Value & " " & r.Cells("nama").Value & " " & r.Cells("alamat").Value).ToArray()
+            Assert.Equal({"240000001000000 PT MITRA JAKARTA"}, baris())
+
+            f.DataGridView1.Rows(0).Selected = True
+            Klik(f.Button2)
+            f.TbNama.Text = "pt mitra baru"
+            Assert.Equal({"Info"}, Klik(f.Button5).ToArray())
+            Assert.Equal({"240000001000000 PT MITRA BARU JAKARTA"}, baris())
+
+            f.DataGridView1.Rows(0).Selected = True
+            Assert.Equal({"Konfirmasi", "Info"}, Klik(f.Button3).ToArray())
+            Assert.Empty(baris())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ImporBuktiPotongParsesThenSavesTheSlipsIntoTheSpt()
+        Sesi.BukaSptBaru()
+        Dim file = BukuBaru({"F113309", "F113310", "F113311", "F113312", "F113316", "F113317", "F113319", "F113321", "PP23", "FAlihTnhBgn", "FSewaTnhBgn", "FJasaKonstruksi"},
+                            New Dictionary(Of String, String) From {
+                                {"F113309", Baris(4, "240000001000000", "PENERIMA HADIAH", "JAKARTA", "IMP-1", "15/01/2021", "MOBIL", 10000000)},
+                                {"F113319", Baris(4, "240000002000000", "ANGGOTA", "BANDUNG", "IMP-2", "20/01/2021", 2000000)}})
+        Using f As New ImporBp
+            f.Show()
+            f.TextBox2.Text = "2021" : f.ComboBox1.SelectedIndex = 0 : f.TextBox4.Text = "0"
+            Assert.Empty(Klik(f.Button1, berkas:=file, selesai:=Function() f.Button1.Enabled))
+            Assert.Equal(2, f.DataGridView1.Rows.Count)
+            Assert.Equal(0, f.DataGridView2.Rows.Count)
+            Assert.Empty(Klik(f.Button4, selesai:=Function() f.Button1.Enabled))
+            Assert.Equal(0, f.DataGridView2.Rows.Count)
+        End Using
+        Using da As New DataAccess.PPh42.BuktiPotong(Utility.ACCESS_FILE_PATH)
+            da.Open()
+            Dim bp = da.GetListOfBpLamp2(Utility.SESSION_SPT.Id).Rows.Cast(Of DataRow).OrderBy(Function(r) CStr(r("Nomor"))).ToList()
+            Assert.Equal({"IMP-1 4 10000000 2500000", "IMP-2 10 2000000 200000"},
+                         bp.Select(Function(r) r("Nomor") & " " & r("IdFormulir") & " " & r("JumlahBruto") & " " & r("JumlahPPh")).ToArray())
+            da.Close()
+        End Using
+        IO.File.Delete(file)
+    End Sub
+
+    <Fact>
+    Public Sub ImporDataPembayaranParsesThenSavesSspAndPbk()
+        Sesi.BukaSptBaru()
+        Dim file = BukuBaru({"SSP", "PBK"}, New Dictionary(Of String, String) From {
+                                {"SSP", Baris(4, "411128", "199", "NTPN0001", 150000, "25/01/2021")},
+                                {"PBK", Baris(4, "PBK-01", 50000, "20/01/2021")}})
+        Using f As New ImporSspBpk
+            f.Show()
+            f.TextBox2.Text = "2021" : f.ComboBox1.SelectedIndex = 0 : f.TextBox4.Text = "0"
+            Assert.Empty(Klik(f.Button1, berkas:=file, selesai:=Function() f.Button1.Enabled))
+            Assert.Equal(2, f.DataGridView1.Rows.Count)
+            Assert.Empty(Klik(f.Button4, selesai:=Function() f.Button1.Enabled))
+            Assert.Equal(0, f.DataGridView2.Rows.Count)
+        End Using
+        Using ssp As New DataAccess.SuratSetoranPajak(Utility.ACCESS_FILE_PATH), pbk As New DataAccess.Pemindahbukuan(Utility.ACCESS_FILE_PATH)
+            ssp.Open()
+            pbk.Open()
+            Dim s = ssp.GetListOfSsp(Utility.SESSION_SPT.Id).Rows.Cast(Of DataRow).Single()
+            Assert.Equal("411128 199 NTPN0001 150000 25/01/2021", s("Kap") & " " & s("Kjs") & " " & s("Ntpn") & " " & s("Jumlah") & " " & s("TglSsp"))
+            Dim p = pbk.GetListOfPbk(Utility.SESSION_SPT.Id).Rows.Cast(Of DataRow).Single()
+            Assert.Equal("PBK-01 50000 20/01/2021", p("NomorPbk") & " " & p("JumlahPbk") & " " & p("TanggalPbk"))
+            ssp.Close()
+            pbk.Close()
+        End Using
+        IO.File.Delete(file)
+    End Sub
+
+    ''' <summary>
+    ''' Fills the slip's header (number, NPWP, name, address); the form's own fields follow.
+    ''' </summary>
+    Private Shared Sub Kepala(m As Form, nomor As String)
+        Ketik(m, "A1", nomor) : Ketik(m, "A2", "240000001000000") : Ketik(m, "A5", "PENERIMA") : Ketik(m, "A6", "JAKARTA")
+    End Sub
+
+    ''' <summary>
+    ''' A slip with one detail line entered in the form's panel: Tambah, Bruto, Simpan line.
+    ''' </summary>
+    Private Shared Sub IsiDetil(m As Form)
+        Tekan(m, "Button4")
+        Ketik(m, "TextBox2", "10000000")
+        Tekan(m, "Button5")
+    End Sub
+
+    <Fact>
+    Public Sub EachSlipFormSavesItsSlipThroughSimpan()
+        Sesi.BukaSptBaru()
+        Dim isi As New Dictionary(Of String, Action(Of Form)) From {
+            {"Bp5", Sub(m) Ketik(m, "A7", "10000000")},
+            {"Bp6", Sub(m) Ketik(m, "A7", "10000000")},
+            {"Bp7", Sub(m)
+                        Ketik(m, "A10", "123456789012345678") : Ketik(m, "A8", "JAKARTA")
+                        IsiDetil(m)
+                    End Sub},
+            {"Bp8", Sub(m) Ketik(m, "A7", "10000000")},
+            {"Bp10", AddressOf IsiDetil},
+            {"Bp11", AddressOf IsiDetil},
+            {"Bp16", AddressOf IsiDetil},
+            {"Bp19", AddressOf IsiDetil}}
+        Dim hasil As New List(Of String)
+        Using f As New FormulirI2
+            f.Show()
+            For Each jenis In isi.Keys
+                Dim nomor = If(jenis = "Bp16", "1234567890123456", "NO-" & jenis)
+                Dim pesan = Klik(f.Button1, jenis, Sub(m)
+                                                       Kepala(m, nomor)
+                                                       isi(jenis)(m)
+                                                       Tekan(m, "Button1")
+                                                   End Sub)
+                hasil.Add(jenis & ": " & String.Join(",", pesan))
+            Next
+        End Using
+        Assert.Equal(isi.Keys.Select(Function(j) j & ": Info").ToArray(), hasil.ToArray())
+        Using da As New DataAccess.PPh42.BuktiPotong(Utility.ACCESS_FILE_PATH)
+            da.Open()
+            Dim bp = da.GetListOfBpLamp2(Utility.SESSION_SPT.Id).Rows.Cast(Of DataRow).ToDictionary(Function(r) CStr(r("IdFormulir")), Function(r) r("Nomor") & " " & r("JumlahBruto") & " " & r("JumlahPPh"))
+            ' Each form takes its own rate: 10,000,000 at the rate of its income kind.
+            Dim t = Utility.TARIF42
+            Dim tarif As New Dictionary(Of String, Double) From {
+                {"Bp5", t.BungaDeposito}, {"Bp6", t.SahamPendiri}, {"Bp7", t.SewaTanah}, {"Bp8", t.JaskonPelaksanaKecil},
+                {"Bp10", t.Koperasi}, {"Bp11", t.Deviden}, {"Bp16", t.Pp23}, {"Bp19", t.SewakhususCovid}}
+            For Each jenis In isi.Keys
+                Dim nomor = If(jenis = "Bp16", "1234567890123456", "NO-" & jenis)
+                Assert.Equal(nomor & " 10000000 " & (100000 * tarif(jenis)), bp(jenis.Substring(2)))
+            Next
+            da.Close()
+        End Using
+    End Sub
+End Class
