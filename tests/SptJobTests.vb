@@ -106,7 +106,8 @@ Public Class SptJobTests
             lp.Open()
             Dim l2 = lp.GetLampiranSpt(Utility.SESSION_SPT.Id, "2")
             Dim l13 = lp.GetLampiranSpt(Utility.SESSION_SPT.Id, "13")
-            For Each x In {New With {.Lamp = l2, .Form = 4, .Nomor = "BP4-001", .Bruto = 1000000.0}, New With {.Lamp = l13, .Form = 12, .Nomor = "SS12-001", .Bruto = 2000000.0}}
+            For Each x In {New With {.Lamp = l2, .Form = 4, .Nomor = "BP4-001", .Bruto = 1000000.0}, New With {.Lamp = l13, .Form = 12, .Nomor = "SS12-001", .Bruto = 2000000.0},
+                         New With {.Lamp = l13, .Form = 14, .Nomor = "SS14-001", .Bruto = 4000000.0}}
                 Dim bp As New DataTemplate.PPh42.BuktiPotongA With {.IdLampiran = x.Lamp.Id, .IdFormulir = CStr(x.Form), .Npwp = "012345674000000", .Nama = "A", .Nomor = x.Nomor, .Tanggal = "15/03/2021", .JumlahBruto = x.Bruto, .JumlahPPh = x.Bruto / 10}
                 bp.DetilBp.Add(New DataTemplate.PPh42.DetilBuktiPotongA With {.IdJenisPenghasilan = "24", .Uraian = x.Nomor, .Bruto = x.Bruto, .PPh = x.Bruto / 10})
                 da.SimpanBpA(bp)
@@ -133,7 +134,7 @@ Public Class SptJobTests
 
         Assert.Equal({"2", "13", "18"}, Nilai("SELECT IdFormulir FROM TbPPh42LampiranSpt WHERE IdSpt = " & id & " ORDER BY IdFormulir"))
         ' Each copied slip gets the detail line of its own source slip.
-        Assert.Equal({"BP4-001|BP4-001|1000000", "SS12-001|SS12-001|2000000"},
+        Assert.Equal({"BP4-001|BP4-001|1000000", "SS12-001|SS12-001|2000000", "SS14-001|SS14-001|4000000"},
                      Nilai("SELECT bp.Nomor, d.Uraian, d.Bruto FROM TbPPh42LampiranSpt lp, TbPPh42BuktiPotongA bp, TbPPh42DetilBuktiPotongA d " &
                            "WHERE lp.IdSpt = " & id & " AND bp.IdLampiran = lp.IdLampiran AND d.IdBp = bp.IdBp AND bp.FgActive = 0 ORDER BY bp.Nomor"))
         Assert.Equal({"BP9-001|0"}, Nilai("SELECT bp.Nomor, bp.FgActive FROM TbPPh42LampiranSpt lp, TbPPh42BuktiPotongB bp WHERE lp.IdSpt = " & id & " AND bp.IdLampiran = lp.IdLampiran"))
@@ -255,6 +256,10 @@ Public Class SptJobTests
             Klik(f.Button4)
             Assert.Equal({"1400000000000001"}, f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Nomor").Value)).ToArray())
             f.ComboBox1.SelectedIndex = 0
+            f.TextBox1.Text = "15"
+            Klik(f.Button4)
+            Assert.Equal({"1500000000000001"}, f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Nomor").Value)).ToArray())
+            f.TextBox1.Text = ""
             Klik(f.Button4)
 
             Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
