@@ -11,54 +11,6 @@ Public Class DaftarBuktiPotongTests
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("id-ID")
     End Sub
 
-    ''' <summary>
-    ''' Clicks the button while a timer works every modal form the click opens: PilihanBp gets the
-    ''' slip type, a slip form is filled and saved by isi, the folder dialog gets folder, and each
-    ''' message box is answered Yes (or OK) with its caption kept. A form still open after its
-    ''' turn is cancelled, so a failed save ends the click. Waits for pesanMin captions.
-    ''' </summary>
-    Private Shared Function Klik(btn As Button, Optional jenis As Integer = 0, Optional isi As Action(Of Form) = Nothing,
-                                 Optional folder As String = Nothing, Optional pesanMin As Integer = 0) As List(Of String)
-        Dim pesan As New List(Of String)
-        Dim dikerjakan As New HashSet(Of Form)
-        Using t As New Timer With {.Interval = 100}
-            AddHandler t.Tick, Sub()
-                                   For Each m As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       If Not m.Modal OrElse Not m.Visible OrElse Not dikerjakan.Add(m) Then Continue For
-                                       Dim p = TryCast(m, PilihanBp)
-                                       If p IsNot Nothing Then
-                                           If jenis = 4 Then p.Bp4.Checked = True Else p.Bp9.Checked = True
-                                           p.BeginInvoke(New MethodInvoker(Sub()
-                                                                               p.Button1.PerformClick()
-                                                                               If p.DialogResult = DialogResult.None Then p.DialogResult = DialogResult.Cancel
-                                                                           End Sub))
-                                       ElseIf TypeOf m Is Bp4 OrElse TypeOf m Is Bp9 Then
-                                           m.BeginInvoke(New MethodInvoker(Sub()
-                                                                               isi(m)
-                                                                               If m.DialogResult = DialogResult.None Then m.DialogResult = DialogResult.Cancel
-                                                                           End Sub))
-                                       ElseIf m.Text = "Browse For Folder" Then
-                                           ' Mono's folder dialog form keeps its FolderBrowserDialog in "owner".
-                                           Dim fbd = CType(m.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m), FolderBrowserDialog)
-                                           fbd.SelectedPath = folder
-                                           m.DialogResult = DialogResult.OK
-                                       Else
-                                           pesan.Add(m.Text)
-                                           m.DialogResult = DialogResult.Yes
-                                       End If
-                                   Next
-                               End Sub
-            t.Start()
-            btn.PerformClick()
-            Dim batas = Now.AddSeconds(30)
-            Do While pesan.Count < pesanMin AndAlso Now < batas
-                Application.DoEvents()
-                Threading.Thread.Sleep(20)
-            Loop
-        End Using
-        Return pesan
-    End Function
-
     Private Shared Sub IsiBp4(m As Form)
         Dim f = DirectCast(m, Bp4)
         f.A1.Text = "BP4-001" : f.A2.Text = "240000001000000" : f.A5.Text = "PENERIMA HADIAH" : f.A6.Text = "JAKARTA"
@@ -97,13 +49,13 @@ Public Class DaftarBuktiPotongTests
         Sesi.BukaSptBaru(3)
         Using f As New FormulirI2
             f.Show()
-            Assert.Equal({"Info"}, Klik(f.Button1, 4, AddressOf IsiBp4))
-            Assert.Equal({"Info"}, Klik(f.Button1, 9, AddressOf IsiBp9))
+            Assert.Equal({"Info"}, Klik(f.Button1, AddressOf IsiBp4, "Bp4"))
+            Assert.Equal({"Info"}, Klik(f.Button1, AddressOf IsiBp9, "Bp9"))
             Assert.Equal({"BP4-001", "BP9-001"}, Nomor(f))
 
             Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
             IO.Directory.CreateDirectory(folder)
-            Assert.Equal({"Info"}, Klik(f.Button6, folder:=folder, pesanMin:=1))
+            Assert.Equal({"Info"}, Klik(f.Button6, berkas:=folder, pesanMin:=1))
             ' The program joins the names with backslashes, as Windows paths.
             Dim berkas = folder & "\" & "\DaftarBupotExpor"
             Assert.Equal("240000001000000;PENERIMA HADIAH;JAKARTA;BP4-001;01/03/2021;MOBIL;10000000;2500000;012345674000000;PT PEMOTONG;",
@@ -143,8 +95,8 @@ Public Class DaftarBuktiPotongTests
         Sesi.BukaSptBaru(3)
         Using f As New FormulirI2
             f.Show()
-            Klik(f.Button1, 4, AddressOf IsiBp4)
-            Klik(f.Button1, 9, AddressOf IsiBp9)
+            Klik(f.Button1, AddressOf IsiBp4, "Bp4")
+            Klik(f.Button1, AddressOf IsiBp9, "Bp9")
             For Each r As DataGridViewRow In f.DataGridView1.Rows
                 r.Selected = True
             Next

@@ -10,47 +10,6 @@ Public Class LaporJobTests
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("id-ID")
     End Sub
 
-    ''' <summary>
-    ''' Clicks the button while a timer works every modal form the click opens: InputSsp is filled
-    ''' and saved by isi, the folder dialog gets folder, and each message box is answered Yes (or
-    ''' OK) with its caption kept. Waits for pesanMin captions (the report file is written on a
-    ''' worker thread).
-    ''' </summary>
-    Private Shared Function Klik(btn As Button, Optional isi As Action(Of InputSsp) = Nothing,
-                                 Optional folder As String = Nothing, Optional pesanMin As Integer = 0) As List(Of String)
-        Dim pesan As New List(Of String)
-        Dim dikerjakan As New HashSet(Of Form)
-        Using t As New Timer With {.Interval = 100}
-            AddHandler t.Tick, Sub()
-                                   For Each m As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       If Not m.Modal OrElse Not m.Visible OrElse Not dikerjakan.Add(m) Then Continue For
-                                       If TypeOf m Is InputSsp Then
-                                           m.BeginInvoke(New MethodInvoker(Sub()
-                                                                               isi(DirectCast(m, InputSsp))
-                                                                               If m.DialogResult = DialogResult.None Then m.DialogResult = DialogResult.Cancel
-                                                                           End Sub))
-                                       ElseIf m.Text = "Browse For Folder" Then
-                                           ' Mono's folder dialog form keeps its FolderBrowserDialog in "owner".
-                                           Dim fbd = CType(m.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m), FolderBrowserDialog)
-                                           fbd.SelectedPath = folder
-                                           m.DialogResult = DialogResult.OK
-                                       Else
-                                           pesan.Add(m.Text)
-                                           m.DialogResult = DialogResult.Yes
-                                       End If
-                                   Next
-                               End Sub
-            t.Start()
-            btn.PerformClick()
-            Dim batas = Now.AddSeconds(30)
-            Do While pesan.Count < pesanMin AndAlso Now < batas
-                Application.DoEvents()
-                Threading.Thread.Sleep(20)
-            Loop
-        End Using
-        Return pesan
-    End Function
-
     Private Shared Sub UbahInduk(ByVal ubah As Action(Of DataTemplate.PPh42.IndukSpt))
         Using da As New DataAccess.PPh42.IndukSpt(Utility.ACCESS_FILE_PATH)
             da.Open()
@@ -101,11 +60,13 @@ Public Class LaporJobTests
         Using f As New ListSsp
             f.Show()
             Assert.Equal({"Info"}, Klik(f.Button1, Sub(m)
-                                                       m.ComboBox1.SelectedIndex = 1
-                                                       m.TextBox2.Text = "0123456789abcdef"
-                                                       m.TextBox3.Text = "1500000"
-                                                       m.TextBox4.Text = "15022021"
-                                                       m.Button4.PerformClick()
+                                                       With DirectCast(m, InputSsp)
+                                                           .ComboBox1.SelectedIndex = 1
+                                                           .TextBox2.Text = "0123456789abcdef"
+                                                           .TextBox3.Text = "1500000"
+                                                           .TextBox4.Text = "15022021"
+                                                           .Button4.PerformClick()
+                                                       End With
                                                    End Sub))
             Assert.Equal(1, f.DataGridView1.Rows.Count)
             Dim r = DaftarSsp().Rows(0)
@@ -120,8 +81,10 @@ Public Class LaporJobTests
             End Using
 
             Assert.Equal({"Info"}, Klik(f.Button2, Sub(m)
-                                                       m.TextBox3.Text = "2000000"
-                                                       m.Button4.PerformClick()
+                                                       With DirectCast(m, InputSsp)
+                                                           .TextBox3.Text = "2000000"
+                                                           .Button4.PerformClick()
+                                                       End With
                                                    End Sub))
             r = DaftarSsp().Rows(0)
             Assert.Equal({"15/02/2021", "300", "2000000"}, {r("TglSsp"), r("Kjs"), CStr(r("Jumlah"))})
@@ -163,7 +126,7 @@ Public Class LaporJobTests
             f.Show()
             f.DataGridView1.CurrentCell = Nothing
             f.DataGridView1.CurrentCell = f.DataGridView1.Rows(0).Cells("no")
-            Assert.Equal({"Info"}, Klik(f.Button1, folder:=folder, pesanMin:=1))
+            Assert.Equal({"Info"}, Klik(f.Button1, berkas:=folder, pesanMin:=1))
         End Using
         ' NPWP, masa twice, year, revision, then the form code; the program joins it with "\".
         Dim nama = "012345674000000" & "01" & "01" & "2021" & "00" & "F1132041218" & ".csv"

@@ -27,23 +27,56 @@ Public Module Sesi
     End Sub
 
     ''' <summary>
-    ''' Clicks the button while a timer closes every modal window the click opens, and gives back
-    ''' their captions.
+    ''' Clicks the button while a timer works every modal window the click opens, as a user would:
+    ''' PilihanBp or PilihanBpSS gets the option named pilihan, another form of the program gets isi
+    ''' (one still open after it is cancelled), the folder or file dialog gets berkas, and each
+    ''' message box is answered Yes (or OK) with its caption kept. Waits for pesanMin captions and
+    ''' for selesai, since some jobs end on a worker thread.
     ''' </summary>
-    Public Function Klik(ByVal btn As Button) As String()
+    Public Function Klik(ByVal btn As Button, Optional ByVal isi As Action(Of Form) = Nothing, Optional ByVal pilihan As String = Nothing,
+                         Optional ByVal berkas As String = Nothing, Optional ByVal pesanMin As Integer = 0, Optional ByVal selesai As Func(Of Boolean) = Nothing) As String()
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
         Dim pesan As New List(Of String)
-        Dim dialog = btn.FindForm()
+        Dim dikerjakan As New HashSet(Of Form) From {btn.FindForm()}
         Using t As New Timer With {.Interval = 100}
             AddHandler t.Tick, Sub()
                                    For Each m As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       If m IsNot dialog AndAlso m.Modal Then
+                                       If Not m.Modal OrElse Not m.Visible OrElse Not dikerjakan.Add(m) Then Continue For
+                                       ' Mono's folder and file dialog forms keep their dialog in "owner".
+                                       Dim owner = m.GetType().GetField("owner", flags)?.GetValue(m)
+                                       If TypeOf owner Is FolderBrowserDialog Then
+                                           DirectCast(owner, FolderBrowserDialog).SelectedPath = berkas
+                                           m.DialogResult = DialogResult.OK
+                                       ElseIf TypeOf owner Is OpenFileDialog Then
+                                           GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(owner).Text = berkas
+                                           DirectCast(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(owner), Button).PerformClick()
+                                       ElseIf m.GetType().Assembly Is GetType(Utility).Assembly AndAlso (isi IsNot Nothing OrElse pilihan IsNot Nothing) Then
+                                           Dim f = m
+                                           f.BeginInvoke(New MethodInvoker(Sub()
+                                                                               Try
+                                                                                   If pilihan IsNot Nothing AndAlso f.GetType().Name.StartsWith("PilihanBp") Then
+                                                                                       DirectCast(f.Controls.Find(pilihan, True).Single(), RadioButton).Checked = True
+                                                                                       DirectCast(f.Controls.Find("Button1", True).Single(), Button).PerformClick()
+                                                                                   Else
+                                                                                       isi(f)
+                                                                                   End If
+                                                                               Finally
+                                                                                   If f.DialogResult = DialogResult.None Then f.DialogResult = DialogResult.Cancel
+                                                                               End Try
+                                                                           End Sub))
+                                       Else
                                            pesan.Add(m.Text)
-                                           m.Close()
+                                           m.DialogResult = DialogResult.Yes
                                        End If
                                    Next
                                End Sub
             t.Start()
             btn.PerformClick()
+            Dim batas = Now.AddSeconds(60)
+            Do While (pesan.Count < pesanMin OrElse (selesai IsNot Nothing AndAlso Not selesai())) AndAlso Now < batas
+                Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            Loop
         End Using
         Return pesan.ToArray()
     End Function

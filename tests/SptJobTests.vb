@@ -11,47 +11,6 @@ Public Class SptJobTests
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("id-ID")
     End Sub
 
-    ''' <summary>
-    ''' Clicks the button while a timer works every modal form the click opens: PilihanBpSS and the
-    ''' slip forms get isi (a form still open after it is cancelled), the folder dialog gets
-    ''' folder, and each message box is answered Yes with its caption kept. Waits for pesanMin
-    ''' captions, since some jobs end on a worker thread.
-    ''' </summary>
-    Private Shared Function Klik(btn As Button, Optional isi As Action(Of Form) = Nothing, Optional folder As String = Nothing,
-                                 Optional pesanMin As Integer = 0) As List(Of String)
-        Dim pesan As New List(Of String)
-        Dim dikerjakan As New HashSet(Of Form)
-        Using t As New Timer With {.Interval = 100}
-            AddHandler t.Tick, Sub()
-                                   For Each m As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       If Not m.Modal OrElse Not m.Visible OrElse Not dikerjakan.Add(m) Then Continue For
-                                       If TypeOf m Is PilihanBpSS OrElse TypeOf m Is Bp12 OrElse TypeOf m Is Bp14 OrElse TypeOf m Is Bp15 Then
-                                           m.BeginInvoke(New MethodInvoker(Sub()
-                                                                               isi(m)
-                                                                               If m.DialogResult = DialogResult.None Then m.DialogResult = DialogResult.Cancel
-                                                                           End Sub))
-                                       ElseIf m.Text = "Browse For Folder" Then
-                                           ' Mono's folder dialog form keeps its FolderBrowserDialog in "owner".
-                                           Dim fbd = CType(m.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m), FolderBrowserDialog)
-                                           fbd.SelectedPath = folder
-                                           m.DialogResult = DialogResult.OK
-                                       Else
-                                           pesan.Add(m.Text)
-                                           m.DialogResult = DialogResult.Yes
-                                       End If
-                                   Next
-                               End Sub
-            t.Start()
-            btn.PerformClick()
-            Dim batas = Now.AddSeconds(30)
-            Do While pesan.Count < pesanMin AndAlso Now < batas
-                Application.DoEvents()
-                Threading.Thread.Sleep(20)
-            Loop
-        End Using
-        Return pesan
-    End Function
-
     Private Shared Function Sql(query As String) As DataTable
         Using con As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Utility.ACCESS_FILE_PATH), da As New Mono.Data.Sqlite.SqliteDataAdapter(query, con)
             Dim dt As New DataTable
@@ -264,7 +223,7 @@ Public Class SptJobTests
 
             Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
             IO.Directory.CreateDirectory(folder)
-            Assert.Equal({"Info"}, Klik(f.Button6, folder:=folder, pesanMin:=1))
+            Assert.Equal({"Info"}, Klik(f.Button6, berkas:=folder, pesanMin:=1))
             ' The program joins the names with backslashes, as Windows paths.
             Dim berkas = folder & "\" & "\DaftarBupotExpor"
             Assert.Equal("012345674000000;PT CONTOH;;1200000000000001;15/03/2021;10000000;250000;", IO.File.ReadAllLines(berkas & "FAlihTnhBgn.csv")(1))

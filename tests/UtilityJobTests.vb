@@ -6,53 +6,6 @@ Imports PPh42.eSPT.PPh42
 ''' Pembayaran) and the slip forms of Daftar Bukti Pemotongan, driven through their own buttons.
 ''' </summary>
 Public Class UtilityJobTests
-    Private Shared ReadOnly Flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-
-    ''' <summary>
-    ''' Clicks the button while a timer works every modal form the click opens: PilihanBp gets the
-    ''' slip type jenis, a slip form is filled and saved by isi, the file dialog opens berkas, and
-    ''' each message box is answered Yes with its caption kept. Then waits until selesai holds.
-    ''' </summary>
-    Private Shared Function Klik(btn As Button, Optional jenis As String = Nothing, Optional isi As Action(Of Form) = Nothing,
-                                 Optional berkas As String = Nothing, Optional selesai As Func(Of Boolean) = Nothing) As List(Of String)
-        Dim pesan As New List(Of String)
-        Dim dikerjakan As New HashSet(Of Form)
-        Using t As New Timer With {.Interval = 100}
-            AddHandler t.Tick, Sub()
-                                   For Each m As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       If Not m.Modal OrElse Not m.Visible OrElse Not dikerjakan.Add(m) Then Continue For
-                                       Dim owner = m.GetType().GetField("owner", Flags)?.GetValue(m)
-                                       If TypeOf m Is PilihanBp Then
-                                           DirectCast(m.Controls.Find(jenis, True).Single(), RadioButton).Checked = True
-                                           m.BeginInvoke(New MethodInvoker(Sub()
-                                                                               DirectCast(m, PilihanBp).Button1.PerformClick()
-                                                                               If m.DialogResult = DialogResult.None Then m.DialogResult = DialogResult.Cancel
-                                                                           End Sub))
-                                       ElseIf m.GetType().Name = jenis Then
-                                           m.BeginInvoke(New MethodInvoker(Sub()
-                                                                               isi(m)
-                                                                               If m.DialogResult = DialogResult.None Then m.DialogResult = DialogResult.Cancel
-                                                                           End Sub))
-                                       ElseIf TypeOf owner Is OpenFileDialog Then
-                                           ' Mono's file dialog: type the name and press its Open button.
-                                           GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(owner).Text = berkas
-                                           DirectCast(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(owner), Button).PerformClick()
-                                       Else
-                                           pesan.Add(m.Text)
-                                           m.DialogResult = DialogResult.Yes
-                                       End If
-                                   Next
-                               End Sub
-            t.Start()
-            btn.PerformClick()
-            Dim batas = Now.AddSeconds(60)
-            Do While selesai IsNot Nothing AndAlso Not selesai() AndAlso Now < batas
-                Application.DoEvents()
-                Threading.Thread.Sleep(20)
-            Loop
-        End Using
-        Return pesan
-    End Function
 
     ''' <summary>
     ''' Types into the named box as a user does: it gets the focus, so leaving it later runs its
@@ -222,7 +175,7 @@ Public Class UtilityJobTests
             f.Show()
             For Each jenis In isi.Keys
                 Dim nomor = If(jenis = "Bp16", "1234567890123456", "NO-" & jenis)
-                Dim pesan = Klik(f.Button1, jenis, Sub(m)
+                Dim pesan = Klik(f.Button1, pilihan:=jenis, isi:=Sub(m)
                                                        Kepala(m, nomor)
                                                        isi(jenis)(m)
                                                        Tekan(m, "Button1")
