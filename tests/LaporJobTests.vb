@@ -10,16 +10,6 @@ Public Class LaporJobTests
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("id-ID")
     End Sub
 
-    Private Shared Sub UbahInduk(ByVal ubah As Action(Of DataTemplate.PPh42.IndukSpt))
-        Using da As New DataAccess.PPh42.IndukSpt(Utility.ACCESS_FILE_PATH)
-            da.Open()
-            Dim ind = da.GetInduk(Utility.SESSION_SPT.Id)
-            ubah(ind)
-            da.EditInduk(ind)
-            da.Close()
-        End Using
-    End Sub
-
     ''' <summary>
     ''' A complete SPT: induk due 100,000 and signed, a Bp4 slip, deposit interest of 5 customers
     ''' and an SSP of 100,000 that pays the amount due.

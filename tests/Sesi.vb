@@ -82,6 +82,19 @@ Public Module Sesi
     End Function
 
     ''' <summary>
+    ''' Changes the open SPT's induk as saved.
+    ''' </summary>
+    Public Sub UbahInduk(ByVal ubah As Action(Of DataTemplate.PPh42.IndukSpt))
+        Using da As New DataAccess.PPh42.IndukSpt(Utility.ACCESS_FILE_PATH)
+            da.Open()
+            Dim ind = da.GetInduk(Utility.SESSION_SPT.Id)
+            ubah(ind)
+            da.EditInduk(ind)
+            da.Close()
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Draws the document's pages as a print controller would (there is no printer here) and
     ''' counts them.
     ''' </summary>

@@ -4,16 +4,6 @@ Imports PPh42.eSPT
 ''' Slips on the jobs' paths: Lapor SPT's paid amount, the shares import, the Induk print.
 ''' </summary>
 Public Class SlipTests
-    Private Shared Sub UbahInduk(ByVal ubah As Action(Of DataTemplate.PPh42.IndukSpt))
-        Using da As New DataAccess.PPh42.IndukSpt(Utility.ACCESS_FILE_PATH)
-            da.Open()
-            Dim ind = da.GetInduk(Utility.SESSION_SPT.Id)
-            ubah(ind)
-            da.EditInduk(ind)
-            da.Close()
-        End Using
-    End Sub
-
     <Fact>
     Public Sub LaporSptCountsThePPhOfSelfPaidSlipsAsPaid()
         Sesi.BukaSptBaru()
