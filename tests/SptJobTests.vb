@@ -228,7 +228,7 @@ Public Class SptJobTests
             Dim berkas = folder & "\" & "\DaftarBupotExpor"
             Assert.Equal("012345674000000;PT CONTOH;;1200000000000001;15/03/2021;10000000;250000;", IO.File.ReadAllLines(berkas & "FAlihTnhBgn.csv")(1))
             Assert.Equal("012345674000000;PT CONTOH;;317101000100100010;JAKARTA;1400000000000001;16/03/2021;20000000;2000000;", IO.File.ReadAllLines(berkas & "FSewaTnhBgn.csv")(1))
-            Assert.Equal("012345674000000;PT CONTOH;;1500000000000001;17/03/2021;30000000;900000;5000000;200000;0;0;", IO.File.ReadAllLines(berkas & "FJasaKonstruksi.csv")(1))
+            Assert.Equal("012345674000000;PT CONTOH;;1500000000000001;17/03/2021;30000000;900000;5000000;200000;0;0;35000000;1100000;", IO.File.ReadAllLines(berkas & "FJasaKonstruksi.csv")(1))
             For Each s In {"FAlihTnhBgn", "FSewaTnhBgn", "FJasaKonstruksi"}
                 IO.File.Delete(berkas & s & ".csv")
             Next

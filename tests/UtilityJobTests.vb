@@ -51,6 +51,13 @@ Public Class UtilityJobTests
         Using f As New SettingTarif
             f.Show()
             Ketik(f, "A2", "25")
+            ' A rate box takes digits and the comma, and refuses letters.
+            Dim onKeyPress = GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Assert.Equal({False, False, True}, "2,x".Select(Function(c)
+                                                               Dim k As New KeyPressEventArgs(c)
+                                                               onKeyPress.Invoke(f.A2, {k})
+                                                               Return k.Handled
+                                                           End Function).ToArray())
             Assert.Equal({"Info"}, Klik(f.Button1).ToArray())
         End Using
         Assert.Equal(25.0, Utility.TARIF42.BungaDeposito)

@@ -28,7 +28,7 @@ Public Class Profile
             TbNamaKpp.Text = DataProfile.NamaKpp
 
             ' EditProfile finds the row by its NPWP, so the NPWP cannot change once saved.
-            TbNpwp.ReadOnly = dao.IsProfileExist
+            TbNpwp.Enabled = Not dao.IsProfileExist
         Catch ex As Exception
             ShowError(ex)
         Finally

@@ -436,7 +436,7 @@ Module Utility
     Public Sub NumberOnly(e As System.Windows.Forms.KeyPressEventArgs, Optional canMin As Boolean = False, Optional canComma As Boolean = False)
         If canMin Then
             If canComma Then
-                If (Not Char.IsDigit(e.KeyChar) And e.KeyChar <> ControlChars.Back) And e.KeyChar <> "-"c And e.KeyChar = "n"c Then
+                If (Not Char.IsDigit(e.KeyChar) And e.KeyChar <> ControlChars.Back) And e.KeyChar <> "-"c And e.KeyChar <> ","c Then
                     e.Handled = True
                 End If
             Else
@@ -446,7 +446,7 @@ Module Utility
             End If
         Else
             If canComma Then
-                If (Not Char.IsDigit(e.KeyChar) And e.KeyChar <> ControlChars.Back) And e.KeyChar = "n"c Then
+                If (Not Char.IsDigit(e.KeyChar) And e.KeyChar <> ControlChars.Back) And e.KeyChar <> ","c Then
                     e.Handled = True
                 End If
             Else

@@ -223,7 +223,7 @@ Public Class Bp14
             Return False
         End If
 
-        If RemoveFormatNpwp(A10.Text.Trim).Trim = "" Then
+        If Trim(RemoveFormatNpwp(A10.Text.Trim)) = "" Then
             ShowWarning("NOP tidak boleh kosong !")
             A10.SelectAll()
             A10.Focus()

@@ -251,7 +251,7 @@ Public Class Bp7
             Return False
         End If
         ' The NOP goes through the same strip as the NPWP fields before the empty check.
-        If RemoveFormatNpwp(A10.Text.Trim()).Trim() = "" Then
+        If Trim(RemoveFormatNpwp(A10.Text.Trim())) = "" Then
             ShowWarning("NOP tidak boleh kosong !")
             A10.SelectAll()
             A10.Focus()

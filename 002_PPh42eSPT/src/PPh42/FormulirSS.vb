@@ -584,6 +584,8 @@ Public Class FormulirSS
                         End Select
                     Next
                     Content &= RefBruto & PerBruto & PelBruto
+                    Content &= Obj.JumlahBruto & ";"
+                    Content &= Obj.JumlahPPh & ";"
                     CsvFJasaKonstruksi.WriteLine(Content)
                     IdxFJasaKonstruksi += 1
                 End If

@@ -585,7 +585,7 @@ Partial Class ImporBp
         '
         'ketErrorInvalid
         '
-        Me.ketErrorInvalid.DataPropertyName = "ketError"
+        Me.ketErrorInvalid.DataPropertyName = "keterror"
         DataGridViewCellStyle39.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         Me.ketErrorInvalid.DefaultCellStyle = DataGridViewCellStyle39
         Me.ketErrorInvalid.HeaderText = "Keterangan Error"
