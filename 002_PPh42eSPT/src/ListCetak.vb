@@ -468,14 +468,14 @@ Public Class ListCetak
             e.Graphics.DrawString("11.  Penghasilan Tertentu Lainnya", nrmFont2, Brushes.Black, New PointF(33, 765))
             e.Graphics.DrawString("JUMLAH", nrmFont3a, Brushes.Black, New PointF(168, 823))
 
-            ' This loop runs once and draws the totals row at y 828: A70 under object value and
+            ' This loop runs once and draws the totals row at y 820: A70 under object value and
             ' A71 under tax.
             Dim charHeight2 As Integer = 15
             Dim h2 = 0
             While (h2 < 1)
-                rect = New Rectangle(23 + 425, 828 + h2 * charHeight2, 152, charHeight2)
+                rect = New Rectangle(23 + 425, 820 + h2 * charHeight2, 152, charHeight2)
                 e.Graphics.DrawString(FormatRupiah(pph42Induk.A70, False), nrmFont2, Brushes.Black, rect, sfr)
-                Dim rect4 As New Rectangle(23 + 425 + 160 + 37, 828 + h2 * charHeight2, 158, charHeight2)
+                Dim rect4 As New Rectangle(23 + 425 + 160 + 37, 820 + h2 * charHeight2, 158, charHeight2)
                 e.Graphics.DrawString(FormatRupiah(pph42Induk.A71, False), nrmFont2, Brushes.Black, rect4, sfr)
                 h2 += 1
             End While
@@ -520,7 +520,7 @@ Public Class ListCetak
             charHeight2 = 15
             lp3 = 0
             h2 = 0
-            While (h2 < 3)
+            While (h2 < 4)
                 rect = New Rectangle(23 + 425, 386 + h2 * charHeight2, 152, charHeight2)
                 Dim rect2 As New Rectangle(23 + 425 + 152, 386 + h2 * charHeight2, 45, charHeight2)
                 Dim rect3 As New Rectangle(600 + 45, 386 + h2 * charHeight2, 158, charHeight2)
@@ -665,9 +665,9 @@ Public Class ListCetak
             lp3 = 0
             h2 = 0
             While (h2 < 2)
-                rect = New Rectangle(23 + 425, 476 + 240 + h2 * charHeight2, 152, charHeight2)
-                Dim rect2 As New Rectangle(23 + 425 + 152, 476 + 240 + h2 * charHeight2, 45, charHeight2)
-                Dim rect3 As New Rectangle(600 + 45, 476 + 240 + h2 * charHeight2, 158, charHeight2)
+                rect = New Rectangle(23 + 425, 476 + 210 + h2 * charHeight2, 152, charHeight2)
+                Dim rect2 As New Rectangle(23 + 425 + 152, 476 + 210 + h2 * charHeight2, 45, charHeight2)
+                Dim rect3 As New Rectangle(600 + 45, 476 + 210 + h2 * charHeight2, 158, charHeight2)
 
                 If h2 <> 1 Then
                     e.Graphics.DrawString(FormatRupiah(pph42Induk.Data(h2 * 3 + 52), False), nrmFont2, Brushes.Black, rect, sfr)
@@ -679,7 +679,7 @@ Public Class ListCetak
                     e.Graphics.FillRectangle(Brushes.DarkGray, rect2)
                     e.Graphics.FillRectangle(Brushes.DarkGray, rect3)
                 End If
-                e.Graphics.DrawLine(p1, 23 + 425, 476 + 270 + h2 * charHeight2, 23 + 780, 476 + 270 + h2 * charHeight2)
+                e.Graphics.DrawLine(p1, 23 + 425, 476 + 240 + h2 * charHeight2, 23 + 780, 476 + 240 + h2 * charHeight2)
                 h2 += 1
             End While
 
@@ -687,9 +687,9 @@ Public Class ListCetak
             lp3 = 0
             h2 = 0
             While (h2 < 2)
-                rect = New Rectangle(23 + 425, 476 + 300 + h2 * charHeight2, 152, charHeight2)
-                Dim rect2 As New Rectangle(23 + 425 + 152, 476 + 300 + h2 * charHeight2, 45, charHeight2)
-                Dim rect3 As New Rectangle(600 + 45, 476 + 300 + h2 * charHeight2, 158, charHeight2)
+                rect = New Rectangle(23 + 425, 476 + 270 + h2 * charHeight2, 152, charHeight2)
+                Dim rect2 As New Rectangle(23 + 425 + 152, 476 + 270 + h2 * charHeight2, 45, charHeight2)
+                Dim rect3 As New Rectangle(600 + 45, 476 + 270 + h2 * charHeight2, 158, charHeight2)
 
                 If h2 <> 1 Then
                     e.Graphics.DrawString(FormatRupiah(pph42Induk.Data(h2 * 3 + 55), False), nrmFont2, Brushes.Black, rect, sfr)
@@ -701,7 +701,7 @@ Public Class ListCetak
                     e.Graphics.FillRectangle(Brushes.DarkGray, rect2)
                     e.Graphics.FillRectangle(Brushes.DarkGray, rect3)
                 End If
-                e.Graphics.DrawLine(p1, 23 + 425, 476 + 330 + h2 * charHeight2, 23 + 780, 476 + 330 + h2 * charHeight2)
+                e.Graphics.DrawLine(p1, 23 + 425, 476 + 270 + h2 * charHeight2, 23 + 780, 476 + 270 + h2 * charHeight2)
                 h2 += 1
             End While
 
@@ -719,9 +719,9 @@ Public Class ListCetak
                         e.Graphics.DrawString("a.", nrmFont1, Brushes.Black, New PointF(52, 776))
                         e.Graphics.DrawString(Mid(pph42Induk.Data(58), 1, 105), nrmFont1, Brushes.Black, rect5, sf)
 
-                        rect = New Rectangle(23 + 425, 746, 152, charHeight2)
-                        rect2 = New Rectangle(23 + 425 + 152, 746, 45, charHeight2)
-                        rect3 = New Rectangle(600 + 45, 746, 158, charHeight2)
+                        rect = New Rectangle(23 + 425, 776, 152, charHeight2)
+                        rect2 = New Rectangle(23 + 425 + 152, 776, 45, charHeight2)
+                        rect3 = New Rectangle(600 + 45, 776, 158, charHeight2)
                         charHeight2 = 15
                         lp3 = 0
                         e.Graphics.DrawString(FormatRupiah(pph42Induk.Data(59), False), nrmFont2, Brushes.Black, rect, sfr)
@@ -738,7 +738,7 @@ Public Class ListCetak
                         e.Graphics.DrawString(Mid(pph42Induk.Data(62), 1, 42), nrmFont1, Brushes.Black, rect5, sf)
 
                         ' h2 is still 2 here, so this row lands at y 476 + 285 + 30 = 791 and case
-                        ' 2 lands at 476 + 315 + 30 = 821. Both depend on the count of the While
+                        ' 2 lands at 476 + 300 + 30 = 806. Both depend on the count of the While
                         ' loop above.
                         rect = New Rectangle(23 + 425, 476 + 285 + h2 * charHeight2, 152, charHeight2)
                         rect2 = New Rectangle(23 + 425 + 152, 476 + 285 + h2 * charHeight2, 45, charHeight2)
@@ -756,9 +756,9 @@ Public Class ListCetak
                         e.Graphics.DrawString("c.", nrmFont1, Brushes.Black, New PointF(52, 806))
                         e.Graphics.DrawString(Mid(pph42Induk.Data(66), 1, 100), nrmFont1, Brushes.Black, rect5, sf)
 
-                        rect = New Rectangle(23 + 425, 476 + 315 + h2 * charHeight2, 152, charHeight2)
-                        rect2 = New Rectangle(23 + 425 + 152, 476 + 315 + h2 * charHeight2, 45, charHeight2)
-                        rect3 = New Rectangle(600 + 45, 476 + 315 + h2 * charHeight2, 158, charHeight2)
+                        rect = New Rectangle(23 + 425, 476 + 300 + h2 * charHeight2, 152, charHeight2)
+                        rect2 = New Rectangle(23 + 425 + 152, 476 + 300 + h2 * charHeight2, 45, charHeight2)
+                        rect3 = New Rectangle(600 + 45, 476 + 300 + h2 * charHeight2, 158, charHeight2)
                         charHeight2 = 15
                         lp3 = 0
                         e.Graphics.DrawString(FormatRupiah(pph42Induk.Data(67), False), nrmFont2, Brushes.Black, rect, sfr)
@@ -766,7 +766,7 @@ Public Class ListCetak
                         e.Graphics.DrawString(FormatRupiah(pph42Induk.Data(69), False), nrmFont2, Brushes.Black, rect3, sfr)
 
                         lp3 += 4
-                        e.Graphics.DrawLine(p1, 23 + 425, 476 + 315 + h2 * charHeight2, 23 + 780, 476 + 315 + h2 * charHeight2)
+                        e.Graphics.DrawLine(p1, 23 + 425, 476 + 300 + h2 * charHeight2, 23 + 780, 476 + 300 + h2 * charHeight2)
                 End Select
             Next
 
@@ -817,7 +817,7 @@ Public Class ListCetak
                         e.Graphics.DrawString("3.   ", nrmFont2, Brushes.Black, New Point(35, 885 + h2 * charHeight2 + (h2 + 1) * 4))
                         e.Graphics.DrawString("Bukti Pemotongan/Pemungutan PPh Final Pasal 4 Ayat (2):", nrmFont2, Brushes.Black, New Point(80, 885 + h2 * charHeight2 + (h2 + 1) * 4))
 
-                        rect = New Rectangle(350, 883 + 101, 50, 17)
+                        rect = New Rectangle(350, 883 + 42, 50, 17)
                         e.Graphics.DrawRectangle(p1, rect)
                         e.Graphics.DrawString(pph42Induk.Data(76), nrmFont2, Brushes.Black, rect, sfc)
                         e.Graphics.DrawString("lembar.", nrmFont2, Brushes.Black, New Point(405, 885 + h2 * charHeight2 + (h2 + 1) * 4))
