@@ -3,7 +3,7 @@ Imports PPh42.eSPT.PPh42
 
 ''' <summary>
 ''' Daftar Bukti Pemotongan (FormulirI2) on a new SPT for March 2021, driven through its own
-''' buttons; slips are entered through PilihanBp and the Bp4 and Bp9 forms that its buttons open.
+''' buttons; slips are entered through PilihanBp and the Bp4, Bp5 and Bp9 forms that its buttons open.
 ''' </summary>
 Public Class DaftarBuktiPotongTests
 
@@ -17,6 +17,13 @@ Public Class DaftarBuktiPotongTests
         f.Button4.PerformClick()
         f.TextBox1.Text = "MOBIL" : f.TextBox2.Text = "10000000" : f.TextBox4.Text = "2500000"
         f.Button5.PerformClick()
+        f.Button1.PerformClick()
+    End Sub
+
+    Private Shared Sub IsiBp5(m As Form)
+        Dim f = DirectCast(m, Bp5)
+        f.A1.Text = "BP5-001" : f.A2.Text = "240000003000000" : f.A5.Text = "PENABUNG" : f.A6.Text = "SURABAYA"
+        f.A7.Focus() : f.A7.Text = "5000000" : f.Button1.Focus()
         f.Button1.PerformClick()
     End Sub
 
@@ -50,8 +57,9 @@ Public Class DaftarBuktiPotongTests
         Using f As New FormulirI2
             f.Show()
             Assert.Equal({"Info"}, Klik(f.Button1, AddressOf IsiBp4, "Bp4"))
+            Assert.Equal({"Info"}, Klik(f.Button1, AddressOf IsiBp5, "Bp5"))
             Assert.Equal({"Info"}, Klik(f.Button1, AddressOf IsiBp9, "Bp9"))
-            Assert.Equal({"BP4-001", "BP9-001"}, Nomor(f))
+            Assert.Equal({"BP4-001", "BP5-001", "BP9-001"}, Nomor(f))
 
             Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
             IO.Directory.CreateDirectory(folder)
@@ -62,8 +70,12 @@ Public Class DaftarBuktiPotongTests
                          IO.File.ReadAllLines(berkas & "F113309.csv")(1))
             Assert.Equal("240000002000000;PEMEGANG OBLIGASI;BANDUNG;BP9-001;01/03/2021;ORI 015;100000000;ORI015;5;15/10/2021;01/01/2021;10/03/2021;98000000;99000000;1000000;5000000;6000000;900000;012345674000000;PT PEMOTONG;",
                          IO.File.ReadAllLines(berkas & "F113317.csv")(1))
-            Assert.False(IO.File.Exists(berkas & "F113310.csv"))
-            IO.File.Delete(berkas & "F113309.csv") : IO.File.Delete(berkas & "F113317.csv") : IO.Directory.Delete(folder)
+            ' Each F113310 row has its header's fields, each value under its own heading.
+            Dim f113310 = IO.File.ReadAllLines(berkas & "F113310.csv").Select(Function(l) l.Split(";"c)).ToArray()
+            Assert.Equal(f113310(0).Length, f113310(1).Length)
+            Assert.Equal({"5000000", "012345674000000", "PT PEMOTONG"},
+                         {"Deposito Rp Bruto", "Npwp Pemotong", "Nama Pemotong"}.Select(Function(h) f113310(1)(Array.IndexOf(f113310(0), h))).ToArray())
+            IO.File.Delete(berkas & "F113309.csv") : IO.File.Delete(berkas & "F113310.csv") : IO.File.Delete(berkas & "F113317.csv") : IO.Directory.Delete(folder)
 
             ' Sold well below cost: Diskonto -8,000,000 + Bunga 5,000,000 gives a negative Bruto and PPh 0.
             Dim IdBp9 = Pilih(f, "BP9-001")
@@ -86,7 +98,7 @@ Public Class DaftarBuktiPotongTests
 
             Pilih(f, "BP4-001")
             Assert.Equal({"Konfirmasi", "Info"}, Klik(f.Button3))
-            Assert.Equal({"BP9-001"}, Nomor(f))
+            Assert.Equal({"BP5-001", "BP9-001"}, Nomor(f))
         End Using
     End Sub
 

@@ -604,9 +604,6 @@ Public Class Bp5
 
     Private Sub Bp5_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
-            ' Set after InitializeComponent, so this height overrides the designer's size.
-            ' Changing the size in the designer alone has no effect.
-            Me.Height = 585
             ' A fresh template ensures the validation and save code have an object in insert mode.
             ' In edit mode, LoadDataBp replaces it with the stored slip.
             TplBp = New DataTemplate.PPh42.BuktiPotongA

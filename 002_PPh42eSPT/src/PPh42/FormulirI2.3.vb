@@ -37,7 +37,7 @@ Partial Public Class FormulirI2
         Dim csv113321 As StreamWriter
         Dim csvPP23 As StreamWriter
 
-        Dim d1, d2, d3, d4, d5, d6, d7, d8, d9 As String
+        Dim d1, d2, d3, d4, d5, d6, d7, d8 As String
 
         Dim DataRowView As DataRow
 
@@ -230,7 +230,6 @@ Partial Public Class FormulirI2
                         d6 = ";;"
                         d7 = ";;"
                         d8 = ";;;"
-                        d9 = ";;"
 
                         For Each DetilBp As DetilBuktiPotongA In BpA.DetilBp
                             Select Case DetilBp.IdJenisPenghasilan
@@ -250,14 +249,12 @@ Partial Public Class FormulirI2
                                     d7 = CStr(DetilBp.Bruto) & ";" & CStr(DetilBp.PPh) & ";"
                                 Case 9
                                     d8 = DetilBp.Uraian & ";" & CStr(DetilBp.Bruto) & ";" & CStr(DetilBp.PPh) & ";"
-                                Case 10
-                                    d9 = CStr(DetilBp.Bruto) & ";" & CStr(DetilBp.PPh) & ";"
                             End Select
                         Next
 
-                        ' The groups are joined in the header's order. Reordering d1 to d9 would
+                        ' The groups are joined in the header's order. Reordering d1 to d8 would
                         ' move the values under the wrong headings.
-                        csvValue1 = csvValue1 & d1 & d2 & d3 & d4 & d5 & d6 & d7 & d8 & d9
+                        csvValue1 = csvValue1 & d1 & d2 & d3 & d4 & d5 & d6 & d7 & d8
                         csvValue1 &= BpA.NpwpPemotong & ";"
                         csvValue1 &= BpA.NamaPemotong & ";"
 
@@ -270,7 +267,7 @@ Partial Public Class FormulirI2
                         csvValue1 &= BpA.Tanggal & ";"
 
                         ' Income type 10 fills the founder-share pair and type 11 the non-founder
-                        ' pair. Type 10 means something else on form 5.
+                        ' pair.
                         d1 = ";;"
                         d2 = ";;"
 
