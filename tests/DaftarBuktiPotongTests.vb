@@ -34,9 +34,8 @@ Public Class DaftarBuktiPotongTests
     End Sub
 
     Private Shared Function Pilih(f As FormulirI2, nomor As String) As Integer
-        f.DataGridView1.ClearSelection()
         Dim baris = f.DataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Nomor").Value) = nomor)
-        baris.Selected = True
+        Sesi.KlikBaris(baris)
         Return CInt(baris.Cells("IdBp").Value)
     End Function
 

@@ -82,6 +82,18 @@ Public Module Sesi
     End Function
 
     ''' <summary>
+    ''' Presses and releases the left mouse button on the row's first shown cell, as a user picks a row.
+    ''' </summary>
+    Public Sub KlikBaris(ByVal baris As DataGridViewRow)
+        Dim g = baris.DataGridView
+        Dim r = g.GetCellDisplayRectangle(baris.Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible).ColumnIndex, baris.Index, False)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)
+        For Each m In {"OnMouseDown", "OnMouseUp"}
+            GetType(Control).GetMethod(m, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {e})
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Changes the open SPT's induk as saved.
     ''' </summary>
     Public Sub UbahInduk(ByVal ubah As Action(Of DataTemplate.PPh42.IndukSpt))

@@ -123,7 +123,7 @@ Public Class SptJobTests
         Using f As New BukaSpt
             f.Show()
             Dim baris = f.DataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("idSpt").Value) = CStr(idMaret))
-            f.DataGridView1.CurrentCell = baris.Cells("MasaPjk")
+            Sesi.KlikBaris(baris)
             Assert.Empty(Sesi.Klik(f.Button1))
             Assert.Equal(DialogResult.OK, f.DialogResult)
         End Using

@@ -74,13 +74,13 @@ Public Class UtilityJobTests
             Dim baris = Function() f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("npwp").Value & " " & r.Cells("nama").Value & " " & r.Cells("alamat").Value).ToArray()
             Assert.Equal({"240000001000000 PT MITRA JAKARTA"}, baris())
 
-            f.DataGridView1.Rows(0).Selected = True
+            Sesi.KlikBaris(f.DataGridView1.Rows(0))
             Klik(f.Button2)
             f.TbNama.Text = "pt mitra baru"
             Assert.Equal({"Info"}, Klik(f.Button5).ToArray())
             Assert.Equal({"240000001000000 PT MITRA BARU JAKARTA"}, baris())
 
-            f.DataGridView1.Rows(0).Selected = True
+            Sesi.KlikBaris(f.DataGridView1.Rows(0))
             Assert.Equal({"Konfirmasi", "Info"}, Klik(f.Button3).ToArray())
             Assert.Empty(baris())
         End Using

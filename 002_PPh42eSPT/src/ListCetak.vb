@@ -117,8 +117,7 @@ Public Class ListCetak
     End Sub
 
     ''' <summary>
-    ''' Row headers are hidden, and with the default selection mode a cell click selects only the
-    ''' cell. Selecting the whole row here keeps SelectedRows non-empty for Button1_Click.
+    ''' Selecting the whole row here keeps SelectedRows non-empty for Button1_Click.
     ''' </summary>
     Private Sub DataGridView1_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEnter
         sender.Rows(e.RowIndex).Selected = True

@@ -95,8 +95,7 @@ Public Class LawanTransaksi
     End Sub
 
     Private Sub DataGridView1_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellEnter
-        ' Row headers are hidden, so this handler is what puts the current row into SelectedRows
-        ' for the edit and delete buttons.
+        ' This handler puts the current row into SelectedRows for the edit and delete buttons.
         sender.Rows(e.RowIndex).Selected = True
     End Sub
 
