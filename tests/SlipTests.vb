@@ -52,17 +52,13 @@ Public Class SlipTests
             f.DataGridView1.CurrentCell = f.DataGridView1.Rows(0).Cells(1)
             Assert.Empty(Klik(f.Button1))
             Dim preview = Global.PPh42.eSPT.My.MyProject.Forms.Main.MdiChildren.OfType(Of MyPrintPreviewDialog).Single()
-            Assert.Equal(1, Sesi.JumlahHalaman(preview.Document))
             ' Amounts stand on their labelled rows: rows 4, 8, 10 and 11c (y 431, 686, 746, 806) show
             ' theirs left of x 580 in the object value column, rows 9 and 11a (716, 776) none; the
             ' C.3 count stands in its box on line 3 (y 925). A zero prints only "0" at the right edge.
-            Using bmp As New Bitmap(850, 1300), g = Graphics.FromImage(bmp)
-                g.Clear(Color.White)
-                GetType(Printing.PrintDocument).GetMethod("OnPrintPage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(preview.Document,
-                    {New Printing.PrintPageEventArgs(g, New Rectangle(0, 0, 850, 1300), New Rectangle(0, 0, 850, 1300), preview.Document.DefaultPageSettings)})
-                Dim tinta = Function(x1 As Integer, x2 As Integer, y As Integer) Enumerable.Range(x1, x2 - x1).Any(Function(x) Enumerable.Range(y + 3, 10).Any(Function(yy) bmp.GetPixel(x, yy).R < 100))
-                Assert.Equal({True, True, True, True, False, False, True}, {431, 686, 746, 806, 716, 776}.Select(Function(y) tinta(452, 580, y)).Concat({tinta(353, 397, 925)}))
-            End Using
+            Assert.Equal(1, Sesi.JumlahHalaman(preview.Document, Sub(bmp)
+                                                                     Dim tinta = Function(x1 As Integer, x2 As Integer, y As Integer) Enumerable.Range(x1, x2 - x1).Any(Function(x) Enumerable.Range(y + 3, 10).Any(Function(yy) bmp.GetPixel(x, yy).R < 100))
+                                                                     Assert.Equal({True, True, True, True, False, False, True}, {431, 686, 746, 806, 716, 776}.Select(Function(y) tinta(452, 580, y)).Concat({tinta(353, 397, 925)}))
+                                                                 End Sub))
             preview.Dispose()
         End Using
     End Sub
