@@ -51,6 +51,7 @@ Public MustInherit Class MsAccess
     Protected Overridable Sub Dispose(ByVal disposing As Boolean)
         If Not Me.disposedValue Then
             If disposing Then
+                If koneksi IsNot Nothing Then koneksi.Dispose()
             End If
         End If
         Me.disposedValue = True
