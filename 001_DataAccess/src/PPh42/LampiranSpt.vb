@@ -313,12 +313,16 @@ Public Class LampiranSpt
 
             tbl = New DataTable
             cmd.Parameters.Clear()
-            ' Rows(0) expects the source to hold a form 18 attachment. Without one this throws
-            ' after the attachments above have already been copied.
+            ' A source without a form 18 attachment has no deposit details, so the copy ends
+            ' after the attachments above.
             cmd.CommandText = "SELECT IdLampiran FROM TbPPh42LampiranSpt WHERE IdFormulir = 18 AND IdSpt = @id"
             cmd.Parameters.AddWithValue("@id", idSource)
             adp.SelectCommand = cmd
             adp.Fill(tbl)
+
+            If tbl.Rows.Count = 0 Then
+                Return 1
+            End If
 
             idSource = CStr(tbl.Rows(0).Item("IdLampiran"))
 
