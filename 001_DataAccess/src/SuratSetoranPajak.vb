@@ -174,9 +174,9 @@ Public Class SuratSetoranPajak
 
         Try
             cmd.Connection = Me.koneksi
-            ' MIN works on the dd/MM/yyyy text, not on the dates, so values compare as strings,
-            ' day first.
-            cmd.CommandText = "SELECT MIN(FORMAT(ss.TglSsp, 'dd/MM/yyyy')) FROM TbSsp ss, TbHeaderSpt dh " & _
+            ' MAX works on the dates themselves; only the result is formatted as dd/MM/yyyy
+            ' text.
+            cmd.CommandText = "SELECT FORMAT(MAX(ss.TglSsp), 'dd/MM/yyyy') FROM TbSsp ss, TbHeaderSpt dh " & _
                               "WHERE dh.IdSpt = @id AND dh.FgDelete = 0 AND dh.idspt = ss.idspt GROUP BY ss.idspt"
             cmd.Parameters.AddWithValue("@id", idSpt)
             adp.SelectCommand = cmd
