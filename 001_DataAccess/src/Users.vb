@@ -116,7 +116,7 @@ Public Class Users
 
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
