@@ -299,6 +299,11 @@ Public Class ContohPrint
             e.Graphics.DrawRectangle(pnGGtop, rcRec41)      'luar
             ' Only one page is produced. Every call to this handler redraws the whole form.
             e.HasMorePages = False
+            fntBrutto1.Dispose() : fntBrutto2.Dispose() : fntBrutto3.Dispose() : fntBrutto11.Dispose() : fntBrutto111.Dispose() : fntBrutto1111.Dispose()
+            fntBrutto11111.Dispose() : fntBrutto111111.Dispose() : fntBrutto111111f.Dispose() : fntBrutto1_.Dispose() : fntBrutto2_.Dispose() : fntBrutto3_.Dispose()
+            fntBrutto11_.Dispose() : fntBrutto111_.Dispose() : fntBrutto11111_.Dispose()
+            pnGGtop.Dispose() : pnGG.Dispose() : pnG.Dispose() : pnE.Dispose()
+            strFormatK.Dispose() : strFormatR.Dispose() : strFormat.Dispose()
         Catch ex As Exception
             Utility.ShowError(ex)
         Finally
@@ -338,6 +343,7 @@ Public Class ContohPrint
             Dim MyImage As System.Drawing.Image = _
             System.Drawing.Image.FromFile("path.jpg") 'path You Image here.
             e.Graphics.DrawImage(MyImage, MyPoint)
+            MyImage.Dispose()
 
             Dim fntBrutto1 As New Font("Arial", 4, FontStyle.Bold)
             Dim fntBrutto2 As New Font("Arial", 5, FontStyle.Bold)
@@ -420,6 +426,11 @@ Public Class ContohPrint
                 End If
                 e.Graphics.DrawLine(pnGG, 450 + 0, 390 + y * Hobjek + 0, 745 + 0, 390 + y * Hobjek + 0)    'garis per-3 uang
             Next
+            fntBrutto1.Dispose() : fntBrutto2.Dispose() : fntBrutto3.Dispose() : fntBrutto11.Dispose() : fntBrutto111.Dispose() : fntBrutto1111.Dispose()
+            fntBrutto11111.Dispose() : fntBrutto111111.Dispose() : fntBrutto111111f.Dispose() : fntBrutto1_.Dispose() : fntBrutto2_.Dispose() : fntBrutto3_.Dispose()
+            fntBrutto11_.Dispose() : fntBrutto111_.Dispose() : fntBrutto11111_.Dispose()
+            pnGGtop.Dispose() : pnGG.Dispose() : pnG.Dispose() : pnE.Dispose()
+            strFormatK.Dispose() : strFormatR.Dispose() : strFormat.Dispose()
 
         Catch ex As Exception
             Utility.ShowError(ex)
