@@ -6,6 +6,7 @@ Public Class InputSsp
     Private EditMode As Boolean
     Private Ssp As DataTemplate.SSP
     Private RefKjs As DataTable
+    Private KapRefKjs As String
     ''' <summary>
     ''' When isEdit is True, EditSsp must be supplied, because Load and TextBox1_Leave read Ssp. In
     ''' add mode Ssp stays Nothing until SimpanData creates it.
@@ -62,6 +63,7 @@ Public Class InputSsp
         Try
             refs.Open()
             Me.RefKjs = refs.GetKjs(Me.TextBox1.Text)
+            Me.KapRefKjs = Me.TextBox1.Text
             Me.ComboBox1.Items.Clear()
 
             For i As Integer = 0 To Me.RefKjs.Rows.Count - 1
@@ -118,6 +120,15 @@ Public Class InputSsp
         '-- Check Session
         If SESSION_SPT Is Nothing Then
             ShowWarning("Session Anda sudah habis. Silahkan pilih SPT lagi !")
+            Return False
+        End If
+
+        '-- Jenis Setoran
+        If Me.ComboBox1.SelectedIndex < 0 Then
+            ShowWarning("Jenis Setoran harus dipilih !")
+
+            Me.ComboBox1.Focus()
+
             Return False
         End If
 
@@ -248,6 +259,8 @@ Public Class InputSsp
         Finally
             ind.Close()
             ind.Dispose()
+            bukpot.Close()
+            bukpot.Dispose()
             setoran.Close()
             setoran.Dispose()
         End Try
@@ -299,9 +312,9 @@ Public Class InputSsp
     Private Sub TextBox1_Leave(sender As Object, e As EventArgs) Handles TextBox1.Leave
         Try
             If Me.EditMode Then
-                ' In edit mode the list is reloaded only when the KAP changed, because reloading
-                ' drops the current selection.
-                If sender.Text <> Me.Ssp.Kap Then
+                ' In edit mode the list is reloaded only when the KAP differs from the one the list
+                ' was loaded for, because reloading drops the current selection.
+                If sender.Text <> Me.KapRefKjs Then
                     Call Me.LoadRefKsj()
                 End If
             Else
