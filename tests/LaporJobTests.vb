@@ -124,7 +124,7 @@ Public Class LaporJobTests
         Using gz As New IO.Compression.GZipStream(IO.File.OpenRead(folder & "\" & nama), IO.Compression.CompressionMode.Decompress)
             gz.CopyTo(isi)
         End Using
-        Assert.Equal(IO.File.ReadAllBytes(IO.Path.Combine(IO.Path.GetTempPath(), nama)), isi.ToArray())
+        Assert.False(IO.File.Exists(IO.Path.Combine(IO.Path.GetTempPath(), nama)))
         Assert.Equal(0, isi.Length Mod 16)
         Using da As New DataAccess.HeaderSpt(Utility.ACCESS_FILE_PATH)
             da.Open()

@@ -187,7 +187,12 @@ Public Class LaporSpt
 
             End Select
         Catch ex As Exception
-            DbBuktiPotong.Open()
+            IndukExist = False
+            TextBox1.Text = 0
+            TextBox2.Text = 0
+            ShowError(ex)
+        Finally
+            DbBuktiPotong.Close()
             DbBuktiPotong.Dispose()
             DbHdrSpt.Close()
             DbHdrSpt.Dispose()
@@ -308,6 +313,10 @@ Public Class LaporSpt
 
             End If
 
+        Catch
+            Button1.Enabled = True
+            Timer1.Enabled = False
+            Throw
         Finally
             DbHeaderSpt.Close()
             DbHeaderSpt.Dispose()
@@ -434,6 +443,11 @@ Public Class LaporSpt
             DbProfil.Dispose()
             DbHdrSpt.Close()
             DbHdrSpt.Dispose()
+            Try
+                If IO.File.Exists(FileBaru) Then IO.File.Delete(FileBaru)
+                If IO.File.Exists(FileTerenkripsi) Then IO.File.Delete(FileTerenkripsi)
+            Catch
+            End Try
         End Try
 
     End Sub
