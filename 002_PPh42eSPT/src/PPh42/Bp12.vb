@@ -214,7 +214,7 @@ Public Class Bp12
             A5.Focus()
             Return False
         End If
-        If A39.Text.Trim = " ""/" & SESSION_SPT.MasaPjk.ToString.PadLeft(2, "0") & "/" & SESSION_SPT.ThnPjk Then
+        If A39.Text.Trim = "/" & SESSION_SPT.MasaPjk.ToString.PadLeft(2, "0") & "/" & SESSION_SPT.ThnPjk Then
             ShowWarning("Tanggal tidak boleh kosong !")
             A39.SelectAll()
             A39.Focus()
