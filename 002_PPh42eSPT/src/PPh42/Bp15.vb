@@ -542,6 +542,7 @@ Public Class Bp15
                 TplBp.IdLampiran = TplLampiran.Id
                 ' A new record always gets three detail rows, ids 21 to 23, even when an amount is
                 ' zero.
+                TplBp.DetilBp.Clear()
                 For i As Integer = 21 To 23
 
                     Dim tpl As New DetilBuktiPotongA
