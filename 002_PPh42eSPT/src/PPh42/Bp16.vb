@@ -466,6 +466,7 @@ Public Class Bp16
         Dim tpl As New DataTemplate.LawanTransaksi
         Try
             da.Open()
+            If Not Utility.IsNPWPValid(Utility.Npwp9(A2.Text)) Then Exit Sub
             tpl.Npwp = Utility.RemoveFormatNpwp(A2.Text)
             tpl.Nama = Utility.AddQuoteOnSql(A5.Text)
             tpl.Alamat = Utility.AddQuoteOnSql(A6.Text)
