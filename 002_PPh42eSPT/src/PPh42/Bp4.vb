@@ -632,6 +632,7 @@ Public Class Bp4
     ''' it exists and inserting it otherwise.
     ''' </summary>
     Private Sub A6_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles A6.Leave
+        If Not Utility.IsNPWPValid(Utility.Npwp9(A2.Text)) Then Exit Sub
         Dim lwn As New DataAccess.LawanTransaksi(Utility.ACCESS_FILE_PATH)
         Dim lwnTransaksi As New DataTemplate.LawanTransaksi
         Try
