@@ -987,6 +987,7 @@ Public Class Bp5
 
                 ' A new slip always gets all eight rows, ids 2 through 9, including rows left at
                 ' zero. LoadDataBp and the edit branch find the rows again by this id.
+                TplBp.DetilBp.Clear()
                 For I As Integer = 2 To 9
                     Dtl = New DataTemplate.PPh42.DetilBuktiPotongA
                     ' TplBp.Id is copied as it stands when the row is built, before SimpanBpA
@@ -1096,6 +1097,7 @@ Public Class Bp5
     ''' without saving.
     ''' </summary>
     Private Sub A6_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles A6.Leave
+        If Not IsNPWPValid(Npwp9(A2.Text)) Then Exit Sub
         Dim DA As New DataAccess.LawanTransaksi(ACCESS_FILE_PATH)
         Dim TplLt As New DataTemplate.LawanTransaksi
 
