@@ -473,6 +473,7 @@ Public Class Bp6
                 Dim Total2 As Double
                 ' A new slip always gets exactly two detail rows: id 10 for founder shares and id
                 ' 11 for non-founder shares. Both are stored even when their value is zero.
+                TplBp.DetilBp.Clear()
                 For IdJenis As Integer = 10 To 11
                     Dtl = New DataTemplate.PPh42.DetilBuktiPotongA
                     Dtl.IdBp = TplBp.Id
@@ -532,6 +533,7 @@ Public Class Bp6
     End Sub
 
     Private Sub A6_Leave(sender As Object, e As System.EventArgs) Handles A6.Leave
+        If Not IsNPWPValid(Npwp9(A2.Text)) Then Exit Sub
         Dim dal As New DataAccess.LawanTransaksi(ACCESS_FILE_PATH)
         Dim Ltr As New DataTemplate.LawanTransaksi
         Try
