@@ -680,10 +680,11 @@ Public Class Bp7
     End Sub
 
     ''' <summary>
-    ''' Inserts or updates the counterparty record as soon as the address field is left, whether or
-    ''' not the slip is saved later.
+    ''' Inserts or updates the counterparty record as soon as the address field is left with a valid
+    ''' NPWP, whether or not the slip is saved later.
     ''' </summary>
     Private Sub A6_Leave(sender As Object, e As EventArgs) Handles A6.Leave
+        If Not IsNPWPValid(Npwp9(A2.Text)) Then Exit Sub
         Dim Fos As New DataAccess.LawanTransaksi(ACCESS_FILE_PATH)
         Dim Ft As New DataTemplate.LawanTransaksi
 
