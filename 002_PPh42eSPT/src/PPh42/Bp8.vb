@@ -731,6 +731,7 @@ Public Class Bp8
                 Dim bruto, pph As Double
                 ' New slips always get all five rows, including categories left at zero. This lets
                 ' a later edit find every category in DetilBp.
+                TplBp.DetilBp.Clear()
                 For i As Integer = 13 To 17
                     Dim Dtl As New DataTemplate.PPh42.DetilBuktiPotongA
                     Dtl.IdBp = TplBp.Id
@@ -810,6 +811,7 @@ Public Class Bp8
     ''' the slip is never saved.
     ''' </summary>
     Private Sub A6_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles A6.Leave
+        If Not IsNPWPValid(Npwp9(A2.Text)) Then Exit Sub
         Dim obj As New DataAccess.LawanTransaksi(ACCESS_FILE_PATH)
         Dim Tpl As New DataTemplate.LawanTransaksi
         Try
