@@ -144,6 +144,7 @@ Partial Public Class FormulirI2
         Try
             ' The attachment record must exist before a slip can be picked and added to it.
             If (SimpanDataLamp()) Then
+                LoadLampiranSpt()
                 With New PilihanBp
                     Try
                         .LampiranSpt = TplLampiran
