@@ -297,6 +297,8 @@ Public Class FormulirSS
             objBp.Dispose()
             objLamp.Close()
             objLamp.Dispose()
+            objInduk.Close()
+            objInduk.Dispose()
         End Try
     End Sub
 
@@ -308,6 +310,7 @@ Public Class FormulirSS
             ' The form 13 attachment row is created first if the return has none yet, so it exists
             ' before a slip is added.
             If SimpanDataLamp() Then
+                LoadLampiranSpt()
                 Dim frm As New PilihanBpSS
 
                 Try
@@ -618,6 +621,9 @@ Public Class FormulirSS
             ExThread = ex
             RaiseEvent OnProcessError(Me, New EventArgs())
         Finally
+            If CsvFAlihTnhBgn IsNot Nothing Then CsvFAlihTnhBgn.Close()
+            If CsvFSewaTnhBgn IsNot Nothing Then CsvFSewaTnhBgn.Close()
+            If CsvFJasaKonstruksi IsNot Nothing Then CsvFJasaKonstruksi.Close()
             ObjOperator.Close()
             ObjOperator.Dispose()
         End Try
