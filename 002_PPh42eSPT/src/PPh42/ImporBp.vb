@@ -79,9 +79,9 @@ Public Class ImporBp
             DataGridView2.DataSource = DtInvalidParsing
             DataGridView2.Refresh()
 
-            ' Saving is only offered when every parsed row passed validation. A single invalid row
-            ' keeps Button4 disabled until the file is fixed and parsed again.
-            If DtInvalidParsing.Rows.Count = 0 Then
+            ' Saving is only offered after parsing, when every parsed row passed validation. A
+            ' single invalid row keeps Button4 disabled until the file is fixed and parsed again.
+            If Proses = JnsProses.Parsing AndAlso DtInvalidParsing.Rows.Count = 0 Then
                 Button4.Enabled = True
             End If
 
@@ -212,6 +212,9 @@ Public Class ImporBp
         Catch ex As Exception
             ShowError(ex)
         Finally
+            DAO.Dispose()
+            DIK.Dispose()
+            DL2.Dispose()
         End Try
     End Sub
     ''' <summary>
@@ -230,9 +233,7 @@ Public Class ImporBp
             MaxPbValue = Excel.GetCountAllRecordBp
             Excel.Close()
 
-            ' With zero records this becomes -1, which ProgressBar rejects with an exception. The
-            ' Catch then reports it and no thread is started.
-            ProgressBar1.Maximum = MaxPbValue - 1
+            ProgressBar1.Maximum = Math.Max(MaxPbValue - 1, 0)
             ProgressBar1.Value = 0
             CurrPbValue = 0
 
@@ -898,6 +899,7 @@ Public Class ImporBp
     ''' two option loops at the end list every bad line instead of stopping at the first.
     ''' </summary>
     Private Function ValidasiTmpBpA(ByVal JnsBp As String, ByVal tpl As BuktiPotongA, ByRef msgRecordInvalid As String) As Boolean
+        msgRecordInvalid = ""
         If tpl.Nomor.Trim = "" Then
             msgRecordInvalid = "Nomor Bukti Potong tidak boleh kosong."
             Return False
@@ -1012,7 +1014,7 @@ Public Class ImporBp
     ''' </summary>
     Private Sub ThreadParsingFile(ByVal FilePath As String)
         'siapkan Engine Excel Reader
-        Dim Excel As New MsExcel(TextBox1.Text)
+        Dim Excel As New MsExcel(FilePath)
         Dim ErMsgx As String = ""
 
         Try
