@@ -123,8 +123,8 @@ Public Class ImporSspBpk
             DataGridView2.DataSource = DtInvalidParsing
             DataGridView2.Refresh()
 
-            ' Save is allowed only when every row of the file passed validation.
-            If (DtInvalidParsing.Rows.Count = 0) Then
+            ' Save is allowed only after parsing, when every row of the file passed validation.
+            If (Proses = JnsProses.Parsing AndAlso DtInvalidParsing.Rows.Count = 0) Then
                 Button4.Enabled = True
             End If
 
@@ -283,7 +283,12 @@ Public Class ImporSspBpk
         Catch ex As Exception
             ShowError(ex)
         Finally
-
+            DALamp.Close()
+            DALamp.Dispose()
+            DAInduk.Close()
+            DAInduk.Dispose()
+            DAHdr.Close()
+            DAHdr.Dispose()
         End Try
 
     End Sub
@@ -304,7 +309,7 @@ Public Class ImporSspBpk
             xls.Close()
 
             ' For example, a count of 50 gives Maximum 49.
-            ProgressBar1.Maximum = MaxPbValue - 1
+            ProgressBar1.Maximum = Math.Max(MaxPbValue - 1, 0)
             ProgressBar1.Value = 0
             CurrPbValue = 0
 
@@ -440,7 +445,7 @@ Public Class ImporSspBpk
     End Function
 
     Private Sub ThreadParsingFile(ByVal FilePath As String)
-        Dim xls As New MsExcel(TextBox1.Text)
+        Dim xls As New MsExcel(FilePath)
         Try
 
             StatusThread = "Mengakses file..."
