@@ -223,7 +223,7 @@ Public Class MsExcel
             dataadapter.Fill(datatable)
             intCount += datatable.Rows(0).Item(0)
 
-            command.CommandText = "SELECT COUNT(1) FROM [PBK$A3:V65536]"
+            command.CommandText = "SELECT COUNT(1) FROM [PBK$A3:J65536]"
             dataadapter.SelectCommand = command
             datatable = New DataTable
             dataadapter.Fill(datatable)
@@ -487,6 +487,7 @@ Public Class MsExcel
     Protected Overridable Sub Dispose(ByVal disposing As Boolean)
         If Not Me.disposedValue Then
             If disposing Then
+                If Not (Me.Koneksi Is Nothing) Then Me.Koneksi.Dispose()
             End If
         End If
         Me.disposedValue = True
