@@ -604,6 +604,7 @@ Public Class Bp10
     ''' itself is never saved.
     ''' </summary>
     Private Sub A6_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles A6.Leave
+        If Not Utility.IsNPWPValid(Utility.Npwp9(A2.Text)) Then Exit Sub
 
         Dim db As New DataAccess.LawanTransaksi(Utility.ACCESS_FILE_PATH)
         Dim tplLawan As New DataTemplate.LawanTransaksi

@@ -615,6 +615,7 @@ Public Class Bp11
     ''' happens whether or not the slip is later validated or saved.
     ''' </summary>
     Private Sub A6_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles A6.Leave
+        If Not IsNPWPValid(Npwp9(A2.Text)) Then Exit Sub
         Dim da As New DataAccess.LawanTransaksi(ACCESS_FILE_PATH)
         Dim t As New DataTemplate.LawanTransaksi
         Try

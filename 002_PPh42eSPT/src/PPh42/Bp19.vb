@@ -635,6 +635,7 @@ Public Class Bp19
     ''' happens whether or not the slip is saved afterwards.
     ''' </summary>
     Private Sub A6_Leave(sender As System.Object, e As System.EventArgs) Handles A6.Leave
+        If Not IsNPWPValid(Npwp9(A2.Text)) Then Exit Sub
         Dim msDataAccess = New DataAccess.LawanTransaksi(ACCESS_FILE_PATH)
         Dim dataLawan As New DataTemplate.LawanTransaksi
         Try

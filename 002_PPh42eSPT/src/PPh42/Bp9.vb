@@ -337,6 +337,7 @@ Public Class Bp9
     ''' Inserts or updates the counterparty record as soon as the address field is left.
     ''' </summary>
     Private Sub A6_Leave(sender As Object, e As EventArgs) Handles A6.Leave
+        If Not IsNPWPValid(Npwp9(A2.Text)) Then Exit Sub
         Dim Fos As New DataAccess.LawanTransaksi(ACCESS_FILE_PATH)
         Dim Ft As New DataTemplate.LawanTransaksi
         Try
