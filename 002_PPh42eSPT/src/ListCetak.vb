@@ -219,6 +219,7 @@ Public Class ListCetak
         Try
             Dim logo As Image = Image.FromFile("path1.jpg")
             e.Graphics.DrawImage(logo, New Point(40, 45))
+            logo.Dispose()
 
             dao.Open()
             pph42Induk = dao.GetInduk(tplHdr.Id)
@@ -948,6 +949,9 @@ Public Class ListCetak
             ' This restores page coordinates after the rotated text.
             e.Graphics.ResetTransform()
 
+            pgFont1.Dispose() : pgFont2.Dispose() : pgFont3.Dispose() : pgFont3a.Dispose() : pgFont3b.Dispose() : pgFont3c.Dispose() : pgFont4.Dispose() : pgFont5.Dispose() : pgFont6.Dispose()
+            nrmFont1.Dispose() : nrmFont2.Dispose() : nrmFont3.Dispose() : nrmFont3a.Dispose() : nrmFont3b.Dispose() : nrmFont4.Dispose()
+            p2.Dispose() : p1.Dispose() : p1l.Dispose() : p0.Dispose() : sf.Dispose() : sfr.Dispose() : sfc.Dispose()
         Finally
             ' The connection is closed even when drawing throws, for example on a missing logo.
             dao.Close()
@@ -1034,6 +1038,7 @@ Public Class ListCetak
         Try
             Dim logo As Image = Image.FromFile("path1.jpg")
             e.Graphics.DrawImage(logo, New Point(37, 52))
+            logo.Dispose()
 
             dao.Open()
             pph42Induk = dao.GetInduk(tplHdr.Id)
@@ -1312,6 +1317,9 @@ Public Class ListCetak
                 intPagePrinted = 0
             End If
 
+            pgFont1.Dispose() : pgFont2.Dispose() : pgFont3.Dispose() : pgFont3a.Dispose() : pgFont3b.Dispose() : pgFont3c.Dispose() : pgFont4.Dispose() : pgFont5.Dispose() : pgFont6.Dispose()
+            nrmFont1.Dispose() : nrmFont2.Dispose() : nrmFont3.Dispose() : nrmFont3a.Dispose() : nrmFont3b.Dispose() : nrmFont4.Dispose()
+            p2.Dispose() : p1.Dispose() : p1l.Dispose() : p0.Dispose() : sf.Dispose() : sfr.Dispose() : sfc.Dispose()
         Finally
             dao.Close()
             dao.Dispose()
@@ -1349,6 +1357,7 @@ Public Class ListCetak
         Try
             Dim logo As Image = Image.FromFile("path1.jpg")
             e.Graphics.DrawImage(logo, New Point(37, 52))
+            logo.Dispose()
 
             dao.Open()
             ' 18 is the attachment code carried by the grid row for this form.
@@ -1612,6 +1621,9 @@ Public Class ListCetak
                 e.Graphics.DrawString("........", nrmFont3a, Brushes.Black, New PointF(863, 750))
             End With
 
+            pgFont1.Dispose() : pgFont2.Dispose() : pgFont3.Dispose() : pgFont3a.Dispose() : pgFont3b.Dispose() : pgFont3c.Dispose() : pgFont4.Dispose() : pgFont5.Dispose() : pgFont6.Dispose()
+            nrmFont1.Dispose() : nrmFont2.Dispose() : nrmFont3.Dispose() : nrmFont3a.Dispose() : nrmFont3b.Dispose() : nrmFont4.Dispose()
+            p2.Dispose() : p1.Dispose() : p1l.Dispose() : p0.Dispose() : sf.Dispose() : sfr.Dispose() : sfc.Dispose()
         Finally
             ' Both connections are closed even when drawing throws.
             dao.Close()

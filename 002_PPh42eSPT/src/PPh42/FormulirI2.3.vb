@@ -591,6 +591,7 @@ Partial Public Class FormulirI2
 
             Dim logo As Image = Image.FromFile("path1.jpg")
             e.Graphics.DrawImage(logo, New Point(37, 52))
+            logo.Dispose()
 
             dao.Open()
 
@@ -718,6 +719,7 @@ Partial Public Class FormulirI2
             Else
                 intPagePrinted = 0
             End If
+            pgFont3a.Dispose() : pgFont3b.Dispose() : nrmFont3a.Dispose() : p2.Dispose() : p1.Dispose() : sf.Dispose() : sfr.Dispose() : sfc.Dispose()
         Finally
             dao.Close()
             dao.Dispose()
