@@ -108,6 +108,8 @@ Public Class UtilityJobTests
             Assert.Equal(0, f.DataGridView2.Rows.Count)
             Assert.Empty(Klik(f.Button4, selesai:=Function() f.Button1.Enabled))
             Assert.Equal(0, f.DataGridView2.Rows.Count)
+            ' Saved slips cannot be saved a second time; only a new parse offers Simpan again.
+            Assert.False(f.Button4.Enabled)
         End Using
         Using da As New DataAccess.PPh42.BuktiPotong(Utility.ACCESS_FILE_PATH)
             da.Open()
@@ -132,6 +134,7 @@ Public Class UtilityJobTests
             Assert.Equal(2, f.DataGridView1.Rows.Count)
             Assert.Empty(Klik(f.Button4, selesai:=Function() f.Button1.Enabled))
             Assert.Equal(0, f.DataGridView2.Rows.Count)
+            Assert.False(f.Button4.Enabled)
         End Using
         Using ssp As New DataAccess.SuratSetoranPajak(Utility.ACCESS_FILE_PATH), pbk As New DataAccess.Pemindahbukuan(Utility.ACCESS_FILE_PATH)
             ssp.Open()
@@ -180,6 +183,11 @@ Public Class UtilityJobTests
         Dim hasil As New List(Of String)
         Using f As New FormulirI2
             f.Show()
+            ' A slip begun without an NPWP and left unsaved: leaving its address stores no counterparty.
+            Assert.Empty(Klik(f.Button1, pilihan:="Bp5", isi:=Sub(m)
+                                                                Ketik(m, "A6", "JAKARTA")
+                                                                Ketik(m, "A7", "10000000")
+                                                            End Sub))
             For Each jenis In isi.Keys
                 Dim nomor = If(jenis = "Bp16", "1234567890123456", "NO-" & jenis)
                 Dim pesan = Klik(f.Button1, pilihan:=jenis, isi:=Sub(m)
@@ -204,6 +212,11 @@ Public Class UtilityJobTests
                 Assert.Equal(nomor & " 10000000 " & (100000 * tarif(jenis)), bp(jenis.Substring(2)))
             Next
             da.Close()
+        End Using
+        Using lt As New DataAccess.LawanTransaksi(Utility.ACCESS_FILE_PATH)
+            lt.Open()
+            Assert.Equal({"240000001000000"}, lt.GetListLawanTransaksi().Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Npwp"))).ToArray())
+            lt.Close()
         End Using
     End Sub
 End Class
