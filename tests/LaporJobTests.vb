@@ -49,6 +49,16 @@ Public Class LaporJobTests
         Sesi.BukaSptBaru()
         Using f As New ListSsp
             f.Show()
+            ' Without a Jenis Setoran the slip is refused with a warning and nothing is saved.
+            Assert.Equal({"Perhatian"}, Klik(f.Button1, Sub(m)
+                                                            With DirectCast(m, InputSsp)
+                                                                .TextBox2.Text = "0123456789abcdef"
+                                                                .TextBox3.Text = "1500000"
+                                                                .TextBox4.Text = "15022021"
+                                                                .Button4.PerformClick()
+                                                            End With
+                                                        End Sub))
+            Assert.Equal(0, DaftarSsp().Rows.Count)
             Assert.Equal({"Info"}, Klik(f.Button1, Sub(m)
                                                        With DirectCast(m, InputSsp)
                                                            .ComboBox1.SelectedIndex = 1
