@@ -138,16 +138,16 @@ Partial Public Class FormulirI1
             ' form is saved. A failure after this point leaves the attachment already updated.
             drLamp.EditLampiranSpt(DtlDeposito)
 
-            Dim BrutoAPendidikTanpak, PphAPpendidikTanpak As Double
-            Dim BrutoAPendidikDenganTunjangan, PphAPendidikDengTunjangan As Double
+            Dim BrutoA13, PphA13 As Double
+            Dim BrutoA16, PphA16 As Double
 
-            dr.GetSumDetilBpA(BrutoAPendidikTanpak, PphAPpendidikTanpak, SESSION_SPT.Id, "2", "6", "10", "")
-            dr.GetSumDetilBpA(BrutoAPendidikDenganTunjangan, PphAPendidikDengTunjangan, SESSION_SPT.Id, "2", "6", "11", "")
+            dr.GetSumDetilBpA(BrutoA13, PphA13, SESSION_SPT.Id, "2", "6", "10", "")
+            dr.GetSumDetilBpA(BrutoA16, PphA16, SESSION_SPT.Id, "2", "6", "11", "")
 
             ' BrutoB has had nothing added to it (see the sum above), so rows A19 to A21 hold form
             ' B only.
-            Dim BrutoB_PendidikanTanpaTunjangan As Double = BrutoB
-            Dim PphB_PendidikanTunjangan As Double = PphB
+            Dim BrutoA19 As Double = BrutoB
+            Dim PphA19 As Double = PphB
 
             Dim BrutoA22, PphA22 As Double
             ' From here on, each two-element array repeats one code. The same shape is used for
@@ -248,17 +248,17 @@ Partial Public Class FormulirI1
             Cnters(1) = "12"
             dr.GetSumBpA(BrutoA49, PphA49, SESSION_SPT.Id, "13", Cnters)
 
-            Induk.A13 = BrutoAPendidikTanpak
-            Induk.A14 = If(BrutoAPendidikTanpak = 0, 0, PphAPpendidikTanpak / BrutoAPendidikTanpak * 100)
-            Induk.A15 = PphAPpendidikTanpak
+            Induk.A13 = BrutoA13
+            Induk.A14 = If(BrutoA13 = 0, 0, PphA13 / BrutoA13 * 100)
+            Induk.A15 = PphA13
 
-            Induk.A16 = BrutoAPendidikDenganTunjangan
-            Induk.A17 = If(BrutoAPendidikDenganTunjangan = 0, 0, PphAPendidikDengTunjangan / BrutoAPendidikDenganTunjangan * 100)
-            Induk.A18 = PphAPendidikDengTunjangan
+            Induk.A16 = BrutoA16
+            Induk.A17 = If(BrutoA16 = 0, 0, PphA16 / BrutoA16 * 100)
+            Induk.A18 = PphA16
 
-            Induk.A19 = BrutoB_PendidikanTanpaTunjangan
-            Induk.A20 = If(BrutoB_PendidikanTanpaTunjangan = 0, 0, PphB_PendidikanTunjangan / BrutoB_PendidikanTanpaTunjangan * 100)
-            Induk.A21 = PphB_PendidikanTunjangan
+            Induk.A19 = BrutoA19
+            Induk.A20 = If(BrutoA19 = 0, 0, PphA19 / BrutoA19 * 100)
+            Induk.A21 = PphA19
 
             Induk.A22 = BrutoA22
             Induk.A23 = If(BrutoA22 = 0, 0, PphA22 / BrutoA22 * 100)
