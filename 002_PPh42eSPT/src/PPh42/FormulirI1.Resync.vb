@@ -12,7 +12,7 @@ Partial Public Class FormulirI1
     ''' overwritten. Throws if the main-form update changes no record.
     ''' </summary>
     Public Sub ResyncIndukLampiran()
-        Dim drIduk As New DataAccess.PPh42.IndukSpt(ACCESS_FILE_PATH)
+        Dim drInduk As New DataAccess.PPh42.IndukSpt(ACCESS_FILE_PATH)
         Dim dr As New DataAccess.PPh42.BuktiPotong(ACCESS_FILE_PATH)
         Dim drLamp As New DataAccess.PPh42.LampiranSpt(ACCESS_FILE_PATH)
         Dim Da As New DataAccess.SuratSetoranPajak(ACCESS_FILE_PATH)
@@ -58,10 +58,10 @@ Partial Public Class FormulirI1
             drLamp.EditLampiranSpt(BrutoA, PphA, SESSION_SPT.Id, "13")
 
             'Induk
-            drIduk.Open()
+            drInduk.Open()
             ' Induk is loaded here because the deposit loop below writes rows A1 to A12 into it,
             ' and everything after that builds on the same object.
-            Induk = drIduk.GetInduk(SESSION_SPT.Id)
+            Induk = drInduk.GetInduk(SESSION_SPT.Id)
 
             'LAMPIRAN 3, deposito
             Dim DtlDeposito As New DataTemplate.PPh42.LampiranSpt
@@ -369,7 +369,7 @@ Partial Public Class FormulirI1
 
             ' A zero result means no record was updated. The Finally block still releases every
             ' accessor before the exception leaves.
-            If drIduk.EditInduk(Induk) = 0 Then Throw New Exception("Gagal Update Induk !")
+            If drInduk.EditInduk(Induk) = 0 Then Throw New Exception("Gagal Update Induk !")
         Finally
             ' Runs on success and on any exception, so each accessor is disposed even when an
             ' earlier step threw.
@@ -382,8 +382,8 @@ Partial Public Class FormulirI1
             drLamp.Close()
             drLamp.Dispose()
 
-            drIduk.Close()
-            drIduk.Dispose()
+            drInduk.Close()
+            drInduk.Dispose()
         End Try
     End Sub
 
