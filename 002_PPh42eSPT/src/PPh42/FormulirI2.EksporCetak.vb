@@ -43,7 +43,7 @@ Partial Public Class FormulirI2
 
         Dim e As Exception
 
-        Dim IsNotBoilerplate As Boolean
+        Dim IsNotObligasi As Boolean
         Dim FormulirNumber As String
 
         Dim _113309lines As Integer
@@ -171,19 +171,19 @@ Partial Public Class FormulirI2
                 ' slip shows as "ke-0".
                 StatusThread = "Menyimpan Bukti Potong ke-" & CurrPbValue
 
-                IsNotBoilerplate = True
+                IsNotObligasi = True
                 ' Form 9 slips live in TbPPh42BuktiPotongB, whose IdBp values overlap those of
                 ' TbPPh42BuktiPotongA, so the row's form picks the table. A slip that cannot be
                 ' loaded throws to the outer handler and the whole export stops.
                 If CInt(DataRowView("IdFormulir")) = 9 Then
-                    'bukti potong terjadi pada formulir boilerplate
-                    IsNotBoilerplate = False
+                    'bukti potong terjadi pada formulir obligasi
+                    IsNotObligasi = False
                     BpB = dbBp.GetBpB(CStr(DataRowView("IdBp")))
                 Else
                     BpA = dbBp.GetBpA(CStr(DataRowView("IdBp")))
                 End If
 
-                If IsNotBoilerplate Then
+                If IsNotObligasi Then
                     ' Field values are written as they are, so a ';' or a line break inside one
                     ' shifts the columns. Every line ends with ';', and so does every header.
                     csvValue1 = BpA.Npwp & ";"
