@@ -39,7 +39,7 @@ Partial Public Class FormulirI2
 
         Dim d1, d2, d3, d4, d5, d6, d7, d8 As String
 
-        Dim DataRowView As DataRow
+        Dim dr As DataRow
 
         Dim e As Exception
 
@@ -165,7 +165,7 @@ Partial Public Class FormulirI2
 
             _COVID19lines = 0
 
-            For Each DataRowView In Param.DtView.Rows
+            For Each dr In Param.DtView.Rows
 
                 ' CurrPbValue counts from 0 and rises only after a row is written, so the first
                 ' slip shows as "ke-0".
@@ -175,12 +175,12 @@ Partial Public Class FormulirI2
                 ' Form 9 slips live in TbPPh42BuktiPotongB, whose IdBp values overlap those of
                 ' TbPPh42BuktiPotongA, so the row's form picks the table. A slip that cannot be
                 ' loaded throws to the outer handler and the whole export stops.
-                If CInt(DataRowView("IdFormulir")) = 9 Then
+                If CInt(dr("IdFormulir")) = 9 Then
                     'bukti potong terjadi pada formulir obligasi
                     IsNotObligasi = False
-                    BpB = dbBp.GetBpB(CStr(DataRowView("IdBp")))
+                    BpB = dbBp.GetBpB(CStr(dr("IdBp")))
                 Else
-                    BpA = dbBp.GetBpA(CStr(DataRowView("IdBp")))
+                    BpA = dbBp.GetBpA(CStr(dr("IdBp")))
                 End If
 
                 If IsNotObligasi Then
