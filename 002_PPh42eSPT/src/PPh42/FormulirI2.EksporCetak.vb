@@ -189,7 +189,7 @@ Partial Public Class FormulirI2
                     csvValue1 = BpA.Npwp & ";"
                     csvValue1 &= BpA.Nama & ";"
                     csvValue1 &= BpA.Alamat & ";"
-                    FormulirNumber = CStr(BpA.IdFormulir)
+                    FormulirNumber = BpA.IdFormulir
 
                     ' _113309
                     If FormulirNumber = "4" Then
