@@ -9,41 +9,41 @@ Partial Public Class FormulirI2
     Dim CurrPbValue As Integer
 
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
-        Dim CsvCtx As New BuktiPotong(ACCESS_FILE_PATH)
+        Dim dao As New BuktiPotong(ACCESS_FILE_PATH)
         Dim Dt As New DataTable
         Try
-            CsvCtx.Open()
+            dao.Open()
             ' Index 0 means no category filter, so slips of all categories are listed.
             If ComboBox1.SelectedIndex > 0 Then
                 ' Category text matching no case leaves Dt as the new empty table.
                 Select Case ComboBox1.SelectedItem.ToString
                     Case "Hadiah Undian"
-                        Dt = CsvCtx.GetListOfBpLamp2A(SESSION_SPT.Id, 4, ComboBox2.SelectedItem.ToString, TextBox1.Text.Trim)
+                        Dt = dao.GetListOfBpLamp2A(SESSION_SPT.Id, 4, ComboBox2.SelectedItem.ToString, TextBox1.Text.Trim)
                     Case "Bunga Deposito / Tabungan, Diskonto SBI, Jasa Giro"
-                        Dt = CsvCtx.GetListOfBpLamp2A(SESSION_SPT.Id, 5, ComboBox2.SelectedItem.ToString, TextBox1.Text.Trim)
+                        Dt = dao.GetListOfBpLamp2A(SESSION_SPT.Id, 5, ComboBox2.SelectedItem.ToString, TextBox1.Text.Trim)
                     Case "Penghasilan Dari Transaksi Penjualan Saham Yang Diperdagangkan Di Bursa Efek"
-                        Dt = CsvCtx.GetListOfBpLamp2A(SESSION_SPT.Id, 6, ComboBox2.SelectedItem.ToString, TextBox1.Text.Trim)
+                        Dt = dao.GetListOfBpLamp2A(SESSION_SPT.Id, 6, ComboBox2.SelectedItem.ToString, TextBox1.Text.Trim)
                     Case "Penghasilan Dari Persewaan Tanah dan/atau Bangunan"
-                        Dt = CsvCtx.GetListOfBpLamp2A(SESSION_SPT.Id, 7, ComboBox2.SelectedItem.ToString, TextBox1.Text.Trim)
+                        Dt = dao.GetListOfBpLamp2A(SESSION_SPT.Id, 7, ComboBox2.SelectedItem.ToString, TextBox1.Text.Trim)
                     Case "Penghasilan Dari Usaha Jasa Konstruksi"
-                        Dt = CsvCtx.GetListOfBpLamp2A(SESSION_SPT.Id, 8, ComboBox2.SelectedItem.ToString, TextBox1.Text.Trim)
+                        Dt = dao.GetListOfBpLamp2A(SESSION_SPT.Id, 8, ComboBox2.SelectedItem.ToString, TextBox1.Text.Trim)
                     Case "Bunga dan/atau Diskonto Obligasi dan Surat Berharga Negara"
-                        Dt = CsvCtx.GetListOfBpLamp2B(SESSION_SPT.Id, ComboBox2.SelectedItem.ToString, TextBox1.Text.Trim)
+                        Dt = dao.GetListOfBpLamp2B(SESSION_SPT.Id, ComboBox2.SelectedItem.ToString, TextBox1.Text.Trim)
                     Case "Bunga Simpanan Koperasi Yang Dibayarkan Oleh Koperasi Kepada Anggota Koperasi Orang Pribadi"
-                        Dt = CsvCtx.GetListOfBpLamp2A(SESSION_SPT.Id, 10, ComboBox2.SelectedItem.ToString, TextBox1.Text.Trim)
+                        Dt = dao.GetListOfBpLamp2A(SESSION_SPT.Id, 10, ComboBox2.SelectedItem.ToString, TextBox1.Text.Trim)
                     Case "Deviden Yang Diterima atau Diperoleh Wajib Pajak Orang Pribadi Dalam Negeri"
-                        Dt = CsvCtx.GetListOfBpLamp2A(SESSION_SPT.Id, 11, ComboBox2.SelectedItem.ToString, TextBox1.Text.Trim)
+                        Dt = dao.GetListOfBpLamp2A(SESSION_SPT.Id, 11, ComboBox2.SelectedItem.ToString, TextBox1.Text.Trim)
                     Case "Penghasilan Dari Usaha yang Diterima / Diperoleh Wajib Pajak yang Memiliki Peredaran Bruto Tertentu"
-                        Dt = CsvCtx.GetListOfBpLamp2A(SESSION_SPT.Id, 16, ComboBox2.SelectedItem.ToString, TextBox1.Text.Trim)
+                        Dt = dao.GetListOfBpLamp2A(SESSION_SPT.Id, 16, ComboBox2.SelectedItem.ToString, TextBox1.Text.Trim)
                     Case "Penghasilan Dari Persewaan dan Penghasilan Lain Sehubungan dengan Penggunaan Harta selain Sewa Tanah dan/atau Bangunan"
-                        Dt = CsvCtx.GetListOfBpLamp2A(SESSION_SPT.Id, 19, ComboBox2.SelectedItem.ToString, TextBox1.Text.Trim)
+                        Dt = dao.GetListOfBpLamp2A(SESSION_SPT.Id, 19, ComboBox2.SelectedItem.ToString, TextBox1.Text.Trim)
                 End Select
             Else
                 ' With empty search text, the ComboBox2 field choice is ignored as well.
                 If TextBox1.Text.Trim = "" Then
-                    Dt = CsvCtx.GetListOfBpLamp2(SESSION_SPT.Id, "", "")
+                    Dt = dao.GetListOfBpLamp2(SESSION_SPT.Id, "", "")
                 Else
-                    Dt = CsvCtx.GetListOfBpLamp2(SESSION_SPT.Id, ComboBox2.SelectedItem.ToString, TextBox1.Text.Trim)
+                    Dt = dao.GetListOfBpLamp2(SESSION_SPT.Id, ComboBox2.SelectedItem.ToString, TextBox1.Text.Trim)
                 End If
             End If
             DataGridView1.DataSource = Dt
@@ -55,8 +55,8 @@ Partial Public Class FormulirI2
             DataGridView1.Refresh()
         Finally
             Dt.Dispose()
-            CsvCtx.Close()
-            CsvCtx.Dispose()
+            dao.Close()
+            dao.Dispose()
         End Try
     End Sub
 
