@@ -341,7 +341,7 @@ Public Class LaporSpt
         Dim FileTerenkripsi As String
         Dim DbHdrSpt As New HeaderSpt(ACCESS_FILE_PATH)
         Dim DbProfil As New ProfileWajibPajak(ACCESS_FILE_PATH)
-        Dim Proif As DataTemplate.ProfileWajibPajak
+        Dim prf As DataTemplate.ProfileWajibPajak
         Dim Peng As EncryptDecryptFiles
         Dim TempHolder As String = "<ENCRYPTION_KEY>"
 
@@ -349,7 +349,7 @@ Public Class LaporSpt
             DbHdrSpt.Open()
             DbProfil.Open()
 
-            Proif = DbProfil.GetProfile()
+            prf = DbProfil.GetProfile()
 
             StatusThread = "Menyiapkan temporary file"
             ' Opening with append set to False creates or truncates the temp file. Every row
@@ -373,7 +373,7 @@ Public Class LaporSpt
                     End Try
 
                     ' TEMPLATE NAMA FILE: npwp,masaPajak,masaPajak,tahunPajak,pembetulan-ke
-                    FileCsv = New String() {Proif.Npwp.PadRight(15, "0"), _
+                    FileCsv = New String() {prf.Npwp.PadRight(15, "0"), _
                                          Param.HeaderSpt.MasaPjk.ToString.PadLeft(2, "0"), _
                                          Param.HeaderSpt.MasaPjk.ToString.PadLeft(2, "0"), _
                                          Param.HeaderSpt.ThnPjk.ToString.PadLeft(4, "0"), _
@@ -386,10 +386,10 @@ Public Class LaporSpt
                     ' The writers each open, append to and close the same file. They must run one
                     ' after another in this order, because the order of the rows is the order in
                     ' the file.
-                    CreateRowsProfilPph42(FileBaru, Proif, Param.HeaderSpt, DataInduk)
+                    CreateRowsProfilPph42(FileBaru, prf, Param.HeaderSpt, DataInduk)
                     CreateRowsIndukPph42(FileBaru, Param.HeaderSpt, DataInduk)
-                    CreateRowLampiranDeposito(FileBaru, Param.HeaderSpt, Proif, DataInduk)
-                    CreateRowsLampiranPph42(FileBaru, Param.HeaderSpt, Proif)
+                    CreateRowLampiranDeposito(FileBaru, Param.HeaderSpt, prf, DataInduk)
+                    CreateRowsLampiranPph42(FileBaru, Param.HeaderSpt, prf)
 
                     StatusThread = "Generate data SSP"
                     CreateRowsSspPPh42(FileBaru, Param.HeaderSpt)
