@@ -140,7 +140,7 @@ Public Class LaporSpt
             DbBuktiPotong.GetSumBpA(_SumBpBruto, _sumBpPPh, IdSptSelected, _idFormulir)
 
             Select Case HDR.JnsSpt
-                Case 0  'PPh42
+                Case JenisSPT.PPh42
                     DbIndukSpt = New IndukSpt(ACCESS_FILE_PATH)
 
                     Try
@@ -275,7 +275,7 @@ Public Class LaporSpt
                 NbRowProgress = 2
 
                 Select Case HDR.JnsSpt
-                    Case 0  'PPh42
+                    Case JenisSPT.PPh42
                         NbRowProgress += 4 'induk, deposito, header bp,dan header ssp
                         DbBp = New BuktiPotong(ACCESS_FILE_PATH)
                         Try
@@ -359,7 +359,7 @@ Public Class LaporSpt
             sw.Close()
 
             Select Case Param.HeaderSpt.JnsSpt
-                Case 0  'PPh42
+                Case JenisSPT.PPh42
                     Dim DataInduk As DataTemplate.PPh42.IndukSpt
                     Dim DbIndukSpt As New IndukSpt(ACCESS_FILE_PATH)
                     Try

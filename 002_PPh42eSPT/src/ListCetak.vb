@@ -146,7 +146,7 @@ Public Class ListCetak
                 kodeJenisSpt = DataGridView1.Rows(DataGridView1.SelectedRows(0).Index).Cells("jnsSpt").Value
                 ' Only return type 0 is printable. Any other value throws and ends in ShowError
                 ' without a preview.
-                If kodeJenisSpt = 0 Then
+                If kodeJenisSpt = Utility.JenisSPT.PPh42 Then
                     ' The cell holds the string written in ListCetak_Load. The late-bound Select
                     ' Case converts it to a number, so "2" matches Case 2.
                     Dim jnsLamp As Object = Me.DataGridView1.Rows(Me.DataGridView1.SelectedRows(0).Index).Cells("idFormulir").Value

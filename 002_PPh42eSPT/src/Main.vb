@@ -308,7 +308,7 @@ Public Class Main
             Select Case Utility.SESSION_SPT.JnsSpt
                 ' Only JnsSpt 0 enables the four form menus. Any other value leaves them disabled,
                 ' while SSP and PBK below are still enabled.
-                Case 0
+                Case Utility.JenisSPT.PPh42
 
                     Me.Text = "e-SPT Masa PPh Pasal 4 Ayat (2)"
 

@@ -146,11 +146,11 @@ Public Class ImporBp
             ' The period is read as type 0, the year from TextBox2, the month as
             ' ComboBox1.SelectedIndex + 1 (1..12) and the revision from TextBox4. A non-numeric
             ' year or revision makes CInt throw, which the Catch below reports.
-            If Not DAO.IsSptExists(0, CInt(TextBox2.Text), ComboBox1.SelectedIndex + 1, CInt(TextBox4.Text)) Then
+            If Not DAO.IsSptExists(JenisSPT.PPh42, CInt(TextBox2.Text), ComboBox1.SelectedIndex + 1, CInt(TextBox4.Text)) Then
                 ShowWarning(String.Format("Data SPT untuk Masa Pajak {0}-{1} Pbtln ke-{2} tidak ditemukan !", ComboBox1.SelectedIndex + 1, TextBox2.Text, TextBox4.Text))
                 Exit Sub
             End If
-            TplHdr = DAO.GetHeaderSpt(0, CInt(TextBox2.Text), ComboBox1.SelectedIndex + 1, CInt(TextBox4.Text))
+            TplHdr = DAO.GetHeaderSpt(JenisSPT.PPh42, CInt(TextBox2.Text), ComboBox1.SelectedIndex + 1, CInt(TextBox4.Text))
             ' A return that already has a later revision is refused here, so slips are only added
             ' to the latest revision of that period.
             If TplHdr.PunyaPembetulan Then

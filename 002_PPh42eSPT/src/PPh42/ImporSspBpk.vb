@@ -209,13 +209,13 @@ Public Class ImporSspBpk
             DAHdr.Open()
 
             'Validasi. Apakah data SPT ada ?
-            If Not DAHdr.IsSptExists(0, TextBox2.Text, ComboBox1.SelectedIndex + 1, TextBox4.Text) Then
+            If Not DAHdr.IsSptExists(JenisSPT.PPh42, TextBox2.Text, ComboBox1.SelectedIndex + 1, TextBox4.Text) Then
                 ShowWarning(String.Format("Data SPT untuk Masa Pajak {0}-{1} Pbtln ke-{2} tidak ditemukan !", ComboBox1.SelectedIndex + 1, TextBox2.Text, TextBox4.Text))
                 Exit Sub
             End If
 
             'Ambil data header SPT
-            TplHdr = DAHdr.GetHeaderSpt(0, TextBox2.Text, ComboBox1.SelectedIndex + 1, TextBox4.Text)
+            TplHdr = DAHdr.GetHeaderSpt(JenisSPT.PPh42, TextBox2.Text, ComboBox1.SelectedIndex + 1, TextBox4.Text)
 
             'Validasi apakah data ini bisa diadakan pembetulan ?
             If TplHdr.PunyaPembetulan Then
