@@ -312,7 +312,7 @@ Public Class BuatSpt
         NumberOnly(e, False, False)
         ' Enter moves focus to the next control, like Tab. Marking it handled stops the key from
         ' reaching the text box.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -320,7 +320,7 @@ Public Class BuatSpt
 
     Private Sub ComboBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox1.KeyPress
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -328,7 +328,7 @@ Public Class BuatSpt
 
     Private Sub TextBox3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox3.KeyPress
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If

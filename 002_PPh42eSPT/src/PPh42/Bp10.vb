@@ -33,7 +33,7 @@ Public Class Bp10
 
     Private Sub A1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A1.KeyPress
         ' Enter acts as Tab; Handled stops the key being processed further by the control.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -41,42 +41,42 @@ Public Class Bp10
 
     Private Sub A2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A2.KeyPress
         Utility.NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A5.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A6.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A39_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A39.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -84,14 +84,14 @@ Public Class Bp10
 
     Private Sub A40_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A40.KeyPress
         Utility.NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A41_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A41.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -99,7 +99,7 @@ Public Class Bp10
 
     '================ DEKLARASI DAN INPUT =====================
     Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -107,7 +107,7 @@ Public Class Bp10
 
     Private Sub TextBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
         Utility.NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -117,7 +117,7 @@ Public Class Bp10
         ' The rate field passes True where the amount fields pass False, matching the rate flag
         ' given to FormatRupiah and FormatPlainNumber.
         Utility.NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -125,7 +125,7 @@ Public Class Bp10
 
     Private Sub TextBox4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox4.KeyPress
         Utility.NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If

@@ -40,7 +40,7 @@ Public Class Bp12
     Private Sub A1_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles A1.KeyPress
         ' Enter moves focus to the next control, and marking it handled stops the key's default
         ' processing.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -48,42 +48,42 @@ Public Class Bp12
 
     Private Sub A2_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles A2.KeyPress
         NumberOnly(e)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A3_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A4_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A5_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles A5.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A6_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles A6.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A39_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles A39.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -91,21 +91,21 @@ Public Class Bp12
 
     Private Sub A40_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
         NumberOnly(e)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A41_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub TextBox1_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -113,7 +113,7 @@ Public Class Bp12
 
     Private Sub TextBox2_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
         NumberOnly(e)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -121,7 +121,7 @@ Public Class Bp12
 
     Private Sub TextBox3_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
         NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -129,7 +129,7 @@ Public Class Bp12
 
     Private Sub TextBox4_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox4.KeyPress
         NumberOnly(e)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If

@@ -39,7 +39,7 @@ Public Class Bp5
     ''' Enter character from reaching the box.
     ''' </summary>
     Private Sub A1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A1.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -49,35 +49,35 @@ Public Class Bp5
         ' NumberOnly runs before the Enter check. Its third argument is True only for the rate
         ' boxes (A8, A12, A16, A20, A24, A28, A31, A35) and False for the amount and NPWP boxes.
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A5.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A6.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -85,7 +85,7 @@ Public Class Bp5
 
     Private Sub A7_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A7.KeyPress
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -93,14 +93,14 @@ Public Class Bp5
 
     Private Sub A9_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A9.KeyPress
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A10_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A10.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -108,7 +108,7 @@ Public Class Bp5
 
     Private Sub A11_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A11.KeyPress
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -116,14 +116,14 @@ Public Class Bp5
 
     Private Sub A13_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A13.KeyPress
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A14_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A14.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -131,7 +131,7 @@ Public Class Bp5
 
     Private Sub A15_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A15.KeyPress
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -139,14 +139,14 @@ Public Class Bp5
 
     Private Sub A17_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A17.KeyPress
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A18_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A18.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -154,7 +154,7 @@ Public Class Bp5
 
     Private Sub A19_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A19.KeyPress
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -162,14 +162,14 @@ Public Class Bp5
 
     Private Sub A21_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A21.KeyPress
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A22_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A22.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -177,7 +177,7 @@ Public Class Bp5
 
     Private Sub A23_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A23.KeyPress
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -185,14 +185,14 @@ Public Class Bp5
 
     Private Sub A25_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A25.KeyPress
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A26_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A26.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -200,7 +200,7 @@ Public Class Bp5
 
     Private Sub A27_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A27.KeyPress
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -208,7 +208,7 @@ Public Class Bp5
 
     Private Sub A29_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A29.KeyPress
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -216,7 +216,7 @@ Public Class Bp5
 
     Private Sub A30_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A30.KeyPress
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -224,14 +224,14 @@ Public Class Bp5
 
     Private Sub A32_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A32.KeyPress
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A33_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A33.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -239,7 +239,7 @@ Public Class Bp5
 
     Private Sub A34_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A34.KeyPress
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -251,7 +251,7 @@ Public Class Bp5
     ''' </summary>
     Private Sub A36_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A36.KeyPress
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             A39.SelectAll()
             A39.Focus()
             e.Handled = True
@@ -259,7 +259,7 @@ Public Class Bp5
     End Sub
 
     Private Sub A39_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A39.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -267,7 +267,7 @@ Public Class Bp5
 
     Private Sub A8_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A8.KeyPress
         NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -275,7 +275,7 @@ Public Class Bp5
 
     Private Sub A12_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A12.KeyPress
         NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -283,7 +283,7 @@ Public Class Bp5
 
     Private Sub A16_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A16.KeyPress
         NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -291,7 +291,7 @@ Public Class Bp5
 
     Private Sub A20_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A20.KeyPress
         NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -299,7 +299,7 @@ Public Class Bp5
 
     Private Sub A24_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A24.KeyPress
         NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -307,7 +307,7 @@ Public Class Bp5
 
     Private Sub A28_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A28.KeyPress
         NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -315,7 +315,7 @@ Public Class Bp5
 
     Private Sub A31_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A31.KeyPress
         NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -323,7 +323,7 @@ Public Class Bp5
 
     Private Sub A35_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A35.KeyPress
         NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -587,14 +587,14 @@ Public Class Bp5
 
     Private Sub A40_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A40.KeyPress
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A41_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A41.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If

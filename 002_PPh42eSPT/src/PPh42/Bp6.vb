@@ -27,7 +27,7 @@ Public Class Bp6
     End Function
 
     Private Sub A1_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles A1.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             ' Enter acts like Tab and moves to the next control in tab order. Setting Handled
             ' stops the key from reaching the text box.
             SendKeys.Send("{TAB}")
@@ -37,35 +37,35 @@ Public Class Bp6
 
     Private Sub A2_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles A2.KeyPress
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A3_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A4_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A5_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles A5.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A6_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles A6.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -73,7 +73,7 @@ Public Class Bp6
 
     Private Sub A7_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles A7.KeyPress
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -81,7 +81,7 @@ Public Class Bp6
 
     Private Sub A9_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles A9.KeyPress
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -89,7 +89,7 @@ Public Class Bp6
 
     Private Sub A11_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles A11.KeyPress
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -97,7 +97,7 @@ Public Class Bp6
 
     Private Sub A13_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles A13.KeyPress
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             ' Enter here jumps straight to the date. Plain Tab order would land on the read-only
             ' totals A37 and A38 first. SelectAll lets typed digits replace the prefilled date.
             A39.SelectAll()
@@ -107,7 +107,7 @@ Public Class Bp6
     End Sub
 
     Private Sub A39_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles A39.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -117,7 +117,7 @@ Public Class Bp6
         ' The rate fields pass True as the third argument, the same flag the rate values get in
         ' FormatRupiah and FormatPlainNumber elsewhere in this form.
         NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -125,7 +125,7 @@ Public Class Bp6
 
     Private Sub A12_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles A12.KeyPress
         NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -203,14 +203,14 @@ Public Class Bp6
 
     Private Sub A40_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles A40.KeyPress
         NumberOnly(e, False, False)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub A41_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles A41.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If

@@ -205,23 +205,23 @@ Partial Public Class FormulirI1
     End Sub
 
     Private Sub AKodeId_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        ' Chr(13) is Enter. Sending TAB moves focus along the form's tab order, and Handled stops
+        ' On Enter, sending TAB moves focus along the form's tab order, and Handled stops
         ' the key from reaching the control, which would otherwise beep or insert a line.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub ANomorId_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
 
     Private Sub AAlamat_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles AAlamat.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             ' Enter in the address switches to the second tab page before focusing A2. A control
             ' on a hidden page cannot take focus. SelectAll makes the next keystroke replace the
             ' shown amount.

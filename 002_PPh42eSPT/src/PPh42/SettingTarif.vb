@@ -82,28 +82,28 @@ Public Class SettingTarif
         ' NumberOnly filters the key before the Enter check. Enter must still reach the check
         ' below for the Tab move to happen.
         NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             Windows.Forms.SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
     Private Sub A2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A2.KeyPress
         NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             Windows.Forms.SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
     Private Sub A3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A3.KeyPress
         NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             Windows.Forms.SendKeys.Send("{TAB}")
             e.Handled = True
         End If
     End Sub
     Private Sub A4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A4.KeyPress
         NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             Windows.Forms.SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -111,7 +111,7 @@ Public Class SettingTarif
 
     Private Sub A5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A5.KeyPress
         NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             Windows.Forms.SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -119,7 +119,7 @@ Public Class SettingTarif
 
     Private Sub A6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A6.KeyPress
         NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             Windows.Forms.SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -127,7 +127,7 @@ Public Class SettingTarif
 
     Private Sub A7_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A7.KeyPress
         NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             Windows.Forms.SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -135,7 +135,7 @@ Public Class SettingTarif
 
     Private Sub A8_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A8.KeyPress
         NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             Windows.Forms.SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -143,7 +143,7 @@ Public Class SettingTarif
 
     Private Sub A9_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A9.KeyPress
         NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             Windows.Forms.SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -151,7 +151,7 @@ Public Class SettingTarif
 
     Private Sub A10_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A10.KeyPress
         NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             Windows.Forms.SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -159,7 +159,7 @@ Public Class SettingTarif
 
     Private Sub A11_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A11.KeyPress
         NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             Windows.Forms.SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -167,7 +167,7 @@ Public Class SettingTarif
 
     Private Sub A12_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A12.KeyPress
         NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             Windows.Forms.SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -175,7 +175,7 @@ Public Class SettingTarif
 
     Private Sub A13_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A13.KeyPress
         NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             Windows.Forms.SendKeys.Send("{TAB}")
             e.Handled = True
         End If
@@ -183,7 +183,7 @@ Public Class SettingTarif
 
     Private Sub A14_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles A14.KeyPress
         NumberOnly(e, False, True)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             Windows.Forms.SendKeys.Send("{TAB}")
             e.Handled = True
         End If
