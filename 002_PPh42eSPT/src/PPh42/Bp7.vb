@@ -659,23 +659,23 @@ Public Class Bp7
     ''' replacing whatever was typed.
     ''' </summary>
     Private Sub A2_Leave(sender As Object, e As EventArgs) Handles A2.Leave
-        Dim Fos As New DataAccess.LawanTransaksi(ACCESS_FILE_PATH)
-        Dim Ft As New DataTemplate.LawanTransaksi
+        Dim lwn As New DataAccess.LawanTransaksi(ACCESS_FILE_PATH)
+        Dim tplLawan As New DataTemplate.LawanTransaksi
 
         Try
-            Fos.Open()
+            lwn.Open()
             If Not EditMode Then
-                If Fos.IsLawanTransaksiExist(RemoveFormatNpwp(sender.Text)) Then
-                    Ft = Fos.GetLawanTransaksi(RemoveFormatNpwp(sender.Text))
-                    A5.Text = Ft.Nama
-                    A6.Text = Ft.Alamat
+                If lwn.IsLawanTransaksiExist(RemoveFormatNpwp(sender.Text)) Then
+                    tplLawan = lwn.GetLawanTransaksi(RemoveFormatNpwp(sender.Text))
+                    A5.Text = tplLawan.Nama
+                    A6.Text = tplLawan.Alamat
                 End If
             End If
         Catch ex As Exception
             ShowError(ex)
         Finally
-            Fos.Close()
-            Fos.Dispose()
+            lwn.Close()
+            lwn.Dispose()
         End Try
     End Sub
 
@@ -685,25 +685,25 @@ Public Class Bp7
     ''' </summary>
     Private Sub A6_Leave(sender As Object, e As EventArgs) Handles A6.Leave
         If Not IsNPWPValid(Npwp9(A2.Text)) Then Exit Sub
-        Dim Fos As New DataAccess.LawanTransaksi(ACCESS_FILE_PATH)
-        Dim Ft As New DataTemplate.LawanTransaksi
+        Dim lwn As New DataAccess.LawanTransaksi(ACCESS_FILE_PATH)
+        Dim tplLawan As New DataTemplate.LawanTransaksi
 
         Try
-            Fos.Open()
-            Ft.Npwp = RemoveFormatNpwp(A2.Text)
-            Ft.Nama = AddQuoteOnSql(A5.Text)
-            Ft.Alamat = AddQuoteOnSql(A6.Text)
+            lwn.Open()
+            tplLawan.Npwp = RemoveFormatNpwp(A2.Text)
+            tplLawan.Nama = AddQuoteOnSql(A5.Text)
+            tplLawan.Alamat = AddQuoteOnSql(A6.Text)
 
-            If Fos.IsLawanTransaksiExist(RemoveFormatNpwp(A2.Text)) Then
-                Fos.UpdateLawanTransaksi(Ft)
+            If lwn.IsLawanTransaksiExist(RemoveFormatNpwp(A2.Text)) Then
+                lwn.UpdateLawanTransaksi(tplLawan)
             Else
-                Fos.InsertLawanTransaksi(Ft)
+                lwn.InsertLawanTransaksi(tplLawan)
             End If
         Catch ex As Exception
             ShowError(ex)
         Finally
-            Fos.Close()
-            Fos.Dispose()
+            lwn.Close()
+            lwn.Dispose()
         End Try
     End Sub
 
