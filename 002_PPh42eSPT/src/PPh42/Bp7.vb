@@ -575,12 +575,12 @@ Public Class Bp7
             ' In edit mode, the matching list entry is changed in place and NewDtl is discarded.
             If EditModeDetilBp Then
                 NewDtl.IdDetilBp = IdDetilBpEdit
-                For Each vb1 As DetilBuktiPotongA In TplBp.DetilBp
-                    If vb1.IdDetilBp = IdDetilBpEdit Then
-                        vb1.Uraian = AddQuoteOnSql("Penghasilan dari persewaan tanah bangunan")
-                        vb1.Bruto = FormatPlainNumber(TextBox2.Text, False)
-                        vb1.Tarif = FormatPlainNumber(TextBox3.Text, True)
-                        vb1.PPh = FormatPlainNumber(TextBox4.Text, False)
+                For Each vDetil As DetilBuktiPotongA In TplBp.DetilBp
+                    If vDetil.IdDetilBp = IdDetilBpEdit Then
+                        vDetil.Uraian = AddQuoteOnSql("Penghasilan dari persewaan tanah bangunan")
+                        vDetil.Bruto = FormatPlainNumber(TextBox2.Text, False)
+                        vDetil.Tarif = FormatPlainNumber(TextBox3.Text, True)
+                        vDetil.PPh = FormatPlainNumber(TextBox4.Text, False)
                         Exit For
                     End If
                 Next
@@ -636,9 +636,9 @@ Public Class Bp7
                 If ShowConfirmYesNo("Anda yakin menghapus data diatas ?") = DialogResult.Yes Then
                     ' Exit For right after Remove stops enumerating a list that has just changed.
                     For i As Integer = 0 To DataGridView1.SelectedRows.Count - 1
-                        For Each vb1 As DetilBuktiPotongA In TplBp.DetilBp
-                            If vb1.IdDetilBp = DataGridView1.Rows(DataGridView1.SelectedRows.Item(i).Index).Cells("IdDetilBp").Value Then
-                                TplBp.DetilBp.Remove(vb1)
+                        For Each vDetil As DetilBuktiPotongA In TplBp.DetilBp
+                            If vDetil.IdDetilBp = DataGridView1.Rows(DataGridView1.SelectedRows.Item(i).Index).Cells("IdDetilBp").Value Then
+                                TplBp.DetilBp.Remove(vDetil)
                                 Exit For
                             End If
                         Next
