@@ -11,7 +11,7 @@ Public Class Bp11
     ''' Written onto every new detail line in Button5_Click.
     ''' </summary>
     Dim IdJenisPenghasilan As Integer = 19
-    Dim IdFormurlir As Integer = 11
+    Dim IdFormulir As Integer = 11
     Dim IdBp As Double
     Dim EditMode As Boolean
     Dim TplBp As DataTemplate.PPh42.BuktiPotongA
@@ -335,7 +335,7 @@ Public Class Bp11
             Else
                 ' Form and attachment ids are assigned only on insert, so editing keeps the stored
                 ' ones.
-                TplBp.IdFormulir = IdFormurlir
+                TplBp.IdFormulir = IdFormulir
                 TplBp.IdLampiran = TplLampiran.Id
                 If da.SimpanBpA(TplBp) = 0 Then Throw New Exception("Gagal Simpan Bukti Potong !")
                 ' The new identity is kept in TplBp.Id after the insert.
