@@ -148,9 +148,9 @@ Public Class Bp19
     ''' </summary>
     Private Sub HitungOtomatis()
         Try
-            Dim Jumlan_Bruto As Double = FormatPlainNumber(TextBox2.Text)
+            Dim Jumlah_Bruto As Double = FormatPlainNumber(TextBox2.Text)
             Dim Tarif As Double = FormatPlainNumber(TextBox3.Text, True)
-            TextBox4.Text = FormatRupiah(Jumlan_Bruto * Tarif / 100)
+            TextBox4.Text = FormatRupiah(Jumlah_Bruto * Tarif / 100)
         Catch ex As Exception
         End Try
     End Sub
