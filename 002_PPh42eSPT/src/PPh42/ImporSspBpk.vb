@@ -677,7 +677,7 @@ Public Class ImporSspBpk
     Private Sub ThreadImporBp(ByVal FilePath As String)
 
         Dim DASsp As New SuratSetoranPajak(ACCESS_FILE_PATH)
-        Dim DABp As New Pemindahbukuan(ACCESS_FILE_PATH)
+        Dim DAPbk As New Pemindahbukuan(ACCESS_FILE_PATH)
 
         Dim rsync As New FormulirI1
 
@@ -688,7 +688,7 @@ Public Class ImporSspBpk
 
             'buka koneksi
             DASsp.Open()
-            DABp.Open()
+            DAPbk.Open()
 
             Dim JumlahBruto, Jumlah As Double
             Dim cnt As Integer
@@ -725,7 +725,7 @@ Public Class ImporSspBpk
 
                 Try
                     'KALO DATA VALID LANGSUNG SAVEKAN KE DATABASE (JANGAN DISIMPAN DI MEMORY)
-                    DABp.SimpanPbk(tPbk)
+                    DAPbk.SimpanPbk(tPbk)
                 Catch ex As Exception
                     'Tampilkan hasil parsing : Invalid
                     WriteError(ex)
@@ -796,8 +796,8 @@ Public Class ImporSspBpk
             DASsp.Close()
             DASsp.Dispose()
 
-            DABp.Close()
-            DABp.Dispose()
+            DAPbk.Close()
+            DAPbk.Dispose()
         End Try
     End Sub
 
