@@ -78,22 +78,22 @@ Public Class ListPbk
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim crtpin As New DataTemplate.Pbk
+        Dim dtPbk As New DataTemplate.Pbk
         Try
             If DataGridView1.SelectedRows.Count > 0 Then
                 ' Cells are looked up by column Name, so renaming a grid column in the designer
                 ' breaks these reads.
-                crtpin.Id = DataGridView1.Rows(DataGridView1.SelectedRows(0).Index).Cells("IdPbk").Value
-                crtpin.TanggalPbk = DataGridView1.Rows(DataGridView1.SelectedRows(0).Index).Cells("TanggalPbk").Value
-                crtpin.NomorPbk = DataGridView1.Rows(DataGridView1.SelectedRows(0).Index).Cells("NomorPbk").Value
-                crtpin.JumlahPbk = DataGridView1.Rows(DataGridView1.SelectedRows(0).Index).Cells("JumlahPbk").Value
+                dtPbk.Id = DataGridView1.Rows(DataGridView1.SelectedRows(0).Index).Cells("IdPbk").Value
+                dtPbk.TanggalPbk = DataGridView1.Rows(DataGridView1.SelectedRows(0).Index).Cells("TanggalPbk").Value
+                dtPbk.NomorPbk = DataGridView1.Rows(DataGridView1.SelectedRows(0).Index).Cells("NomorPbk").Value
+                dtPbk.JumlahPbk = DataGridView1.Rows(DataGridView1.SelectedRows(0).Index).Cells("JumlahPbk").Value
 
                 Dim frm As New InputPbk
 
                 Try
                     ' True with a filled record opens the input form for editing; the list is
                     ' reloaded only when it returns OK.
-                    If frm.ShowDialog(True, crtpin) = DialogResult.OK Then
+                    If frm.ShowDialog(True, dtPbk) = DialogResult.OK Then
                         Call LoadDataList()
                     End If
                 Finally
@@ -107,16 +107,16 @@ Public Class ListPbk
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim Pin As New Pemindahbukuan(ACCESS_FILE_PATH)
+        Dim Pbk As New Pemindahbukuan(ACCESS_FILE_PATH)
 
         Try
             If DataGridView1.SelectedRows.Count > 0 Then
-                Pin.Open()
+                Pbk.Open()
                 If ShowConfirmYesNo("Anda yakin menghapus data diatas ?") = Windows.Forms.DialogResult.Yes Then
                     ' Every selected row is deleted by its hidden IdPbk value, and the list is
                     ' reloaded only after the loop ends.
                     For i = 0 To DataGridView1.SelectedRows.Count - 1
-                        Pin.HapusPbk(DataGridView1.Rows(DataGridView1.SelectedRows(i).Index).Cells("IdPbk").Value)
+                        Pbk.HapusPbk(DataGridView1.Rows(DataGridView1.SelectedRows(i).Index).Cells("IdPbk").Value)
                     Next
                     Call Thread.Sleep(500)
                     Call Me.LoadDataList()
@@ -126,8 +126,8 @@ Public Class ListPbk
         Catch ex As Exception
             Call ShowError(ex)
         Finally
-            Pin.Close()
-            Pin.Dispose()
+            Pbk.Close()
+            Pbk.Dispose()
         End Try
     End Sub
 End Class
