@@ -31,16 +31,16 @@ Public Class ListSsp
 
     Private Sub LoadDataList()
         Dim dataAccess As SuratSetoranPajak = New SuratSetoranPajak(ACCESS_FILE_PATH)
-        Dim listOfRekening As New DataTable
+        Dim listOfSsp As New DataTable
         Try
             dataAccess.Open()
-            listOfRekening = dataAccess.GetListOfSsp(SESSION_SPT.Id)
-            Me.DataGridView1.DataSource = listOfRekening
+            listOfSsp = dataAccess.GetListOfSsp(SESSION_SPT.Id)
+            Me.DataGridView1.DataSource = listOfSsp
             ' On an empty list no row is selected, so edit and delete do nothing until a slip is
             ' added.
-            If listOfRekening.Rows.Count > 0 Then Me.DataGridView1.Rows(0).Selected = True
+            If listOfSsp.Rows.Count > 0 Then Me.DataGridView1.Rows(0).Selected = True
         Finally
-            listOfRekening.Dispose()
+            listOfSsp.Dispose()
             dataAccess.Close()
             dataAccess.Dispose()
         End Try
