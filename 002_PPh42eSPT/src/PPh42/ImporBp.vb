@@ -136,8 +136,8 @@ Public Class ImporBp
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim dlg As New OpenFileDialog
         Dim DAO As New DataAccess.HeaderSpt(ACCESS_FILE_PATH)
-        Dim DIK As New DataAccess.PPh42.IndukSpt(ACCESS_FILE_PATH)
-        Dim DL2 As New DataAccess.PPh42.LampiranSpt(ACCESS_FILE_PATH)
+        Dim DAInduk As New DataAccess.PPh42.IndukSpt(ACCESS_FILE_PATH)
+        Dim DALamp As New DataAccess.PPh42.LampiranSpt(ACCESS_FILE_PATH)
 
         Try
             Proses = JnsProses.Parsing
@@ -159,8 +159,8 @@ Public Class ImporBp
             End If
 
             'Periksa Induk Spt
-            DIK.Open()
-            If Not DIK.IsIndukExist(TplHdr.Id) Then
+            DAInduk.Open()
+            If Not DAInduk.IsIndukExist(TplHdr.Id) Then
                 ShowWarning(String.Format("Data Induk SPT untuk Masa Pajak {0}-{1} Pbtln ke-{2} tidak ditemukan !", ComboBox1.SelectedIndex + 1, TextBox2.Text, TextBox4.Text))
                 Exit Sub
             End If
@@ -168,37 +168,37 @@ Public Class ImporBp
             ' selection stays even if the user cancels the dialog.
             SESSION_SPT = TplHdr
             My.Forms.Main.TampilkanMenuSpt()
-            TplIdk = DIK.GetInduk(TplHdr.Id)
+            TplIdk = DAInduk.GetInduk(TplHdr.Id)
 
-            DL2.Open()
+            DALamp.Open()
             ' The three attachments are created on first import. Each Id is read with GetIdentity
-            ' straight after its create call, before any other insert on DL2, so it belongs to
+            ' straight after its create call, before any other insert on DALamp, so it belongs to
             ' that attachment. TplL2 receives the withheld slips and TplLS the self-paid sheets.
-            If Not DL2.IsLampiranExist(TplHdr.Id, "2") Then
+            If Not DALamp.IsLampiranExist(TplHdr.Id, "2") Then
                 TplL2 = New DataTemplate.PPh42.LampiranSpt
                 TplL2.IdFormulir = "2"
-                DL2.CreateLampiranSpt(TplL2, TplHdr.Id)
-                TplL2.Id = DL2.GetIdentity
+                DALamp.CreateLampiranSpt(TplL2, TplHdr.Id)
+                TplL2.Id = DALamp.GetIdentity
             Else
-                TplL2 = DL2.GetLampiranSpt(TplHdr.Id, "2")
+                TplL2 = DALamp.GetLampiranSpt(TplHdr.Id, "2")
             End If
 
-            If Not DL2.IsLampiranExist(TplHdr.Id, "18") Then
+            If Not DALamp.IsLampiranExist(TplHdr.Id, "18") Then
                 TplL3 = New DataTemplate.PPh42.LampiranSpt
                 TplL3.IdFormulir = "18"
-                DL2.CreateLampiranSpt(TplL3, TplHdr.Id)
-                TplL3.Id = DL2.GetIdentity
+                DALamp.CreateLampiranSpt(TplL3, TplHdr.Id)
+                TplL3.Id = DALamp.GetIdentity
             Else
-                TplL3 = DL2.GetLampiranSpt(TplHdr.Id, "18")
+                TplL3 = DALamp.GetLampiranSpt(TplHdr.Id, "18")
             End If
 
-            If Not DL2.IsLampiranExist(TplHdr.Id, "13") Then
+            If Not DALamp.IsLampiranExist(TplHdr.Id, "13") Then
                 TplLS = New DataTemplate.PPh42.LampiranSpt
                 TplLS.IdFormulir = "13"
-                DL2.CreateLampiranSpt(TplLS, TplHdr.Id)
-                TplLS.Id = DL2.GetIdentity
+                DALamp.CreateLampiranSpt(TplLS, TplHdr.Id)
+                TplLS.Id = DALamp.GetIdentity
             Else
-                TplLS = DL2.GetLampiranSpt(TplHdr.Id, "13")
+                TplLS = DALamp.GetLampiranSpt(TplHdr.Id, "13")
             End If
 
             dlg.InitialDirectory = My.Application.Info.DirectoryPath
@@ -213,8 +213,8 @@ Public Class ImporBp
             ShowError(ex)
         Finally
             DAO.Dispose()
-            DIK.Dispose()
-            DL2.Dispose()
+            DAInduk.Dispose()
+            DALamp.Dispose()
         End Try
     End Sub
     ''' <summary>
