@@ -1015,7 +1015,7 @@ Public Class ImporBp
     Private Sub ThreadParsingFile(ByVal FilePath As String)
         'siapkan Engine Excel Reader
         Dim Excel As New MsExcel(FilePath)
-        Dim ErMsgx As String = ""
+        Dim msgInvalidRec As String = ""
 
         Try
             StatusThread = "Mengakses file..."
@@ -1133,11 +1133,11 @@ Public Class ImporBp
                             tmpBp.Nomor = IIf(IsDBNull(row(3)), "", row(3))
                             tmpBp.Tanggal = IIf(IsDBNull(row(4)), "", row(4))
 
-                            If ValidasiTmpBpB(tmpBp, ErMsgx) Then
+                            If ValidasiTmpBpB(tmpBp, msgInvalidRec) Then
                                 ListTmpBpBValid.Add(tmpBp)
                             Else
                                 'invalid record
-                                tmpBp.MsgImporInvalid = ErMsgx
+                                tmpBp.MsgImporInvalid = msgInvalidRec
                                 ListTmpBpBInvalid.Add(tmpBp)
                             End If
                         Catch Ex As Exception
@@ -1163,11 +1163,11 @@ Public Class ImporBp
                             tmpBp.SheetName = WsName
                             tmpBp.RowNo = (r + 4).ToString
 
-                            If ValidasiTmpBpA(WsName, tmpBp, ErMsgx) Then
+                            If ValidasiTmpBpA(WsName, tmpBp, msgInvalidRec) Then
                                 ListTmpBpAValid.Add(tmpBp)
                             Else
                                 'invalid record
-                                tmpBp.MsgImporInvalid = ErMsgx
+                                tmpBp.MsgImporInvalid = msgInvalidRec
                                 ListTmpBpAInvalid.Add(tmpBp)
                             End If
                         Catch Ex As Exception
