@@ -701,9 +701,9 @@ Public Class LaporSpt
             Dim TDiBayarDN As String, TDiBayarLN As String
             Dim PPhDiBayarDN As String, PPhDiBayarLN As String
             Dim edtNamaWpPemotong As String, edtNpwpPemotong As String
-            Dim edtNomorBp As String, edtTglBp As String
-            Dim cboTempatBerenang As String, edtAirPermukaan As String
-            Dim edtLapanganMigas As String, edtPanasBumi As String
+            Dim opsiJenis2 As String, opsiJenis3 As String
+            Dim opsiJenis4 As String, opsiJenis5 As String
+            Dim opsiJenis6 As String, edtPanasBumi As String
             Dim EdtJnsIjinLain As String, edtNoIjinLain As String
             Dim edtTglIjinLain As String, edtOpsiIjinLain As String
             Dim TDiBayarDN_SW As String, TDiBayarLN_SW As String
@@ -790,11 +790,11 @@ Public Class LaporSpt
                         strCsv &= BuktiPotongA.Tanggal & ";"
                         strCsv &= BuktiPotongA.Nomor & ";"
 
-                        edtNomorBp = ""
-                        edtTglBp = ""
-                        cboTempatBerenang = ""
-                        edtAirPermukaan = ""
-                        edtLapanganMigas = ""
+                        opsiJenis2 = ""
+                        opsiJenis3 = ""
+                        opsiJenis4 = ""
+                        opsiJenis5 = ""
+                        opsiJenis6 = ""
                         ' Every slot starts empty with the same number of separators as a filled
                         ' slot. A detail type that is absent then still leaves its columns in
                         ' place. The last slot holds uraian plus three values, so its empty form
@@ -811,19 +811,19 @@ Public Class LaporSpt
                         ' later one overwrites the earlier.
                         For Each dtl As DataTemplate.PPh42.DetilBuktiPotongA In BuktiPotongA.DetilBp
                             If dtl.IdJenisPenghasilan = 2 Then
-                                edtNomorBp = dtl.Opsi
+                                opsiJenis2 = dtl.Opsi
                                 TDiBayarDN = dtl.Bruto & ";" & dtl.Tarif & ";" & dtl.Pph & ";"
                             ElseIf dtl.IdJenisPenghasilan = 3 Then
-                                edtTglBp = dtl.Opsi
+                                opsiJenis3 = dtl.Opsi
                                 TDiBayarLN = dtl.Bruto & ";" & dtl.Tarif & ";" & dtl.Pph & ";"
                             ElseIf dtl.IdJenisPenghasilan = 4 Then
-                                cboTempatBerenang = dtl.Opsi
+                                opsiJenis4 = dtl.Opsi
                                 PPhDiBayarDN = dtl.Bruto & ";" & dtl.Tarif & ";" & dtl.Pph & ";"
                             ElseIf dtl.IdJenisPenghasilan = 5 Then
-                                edtAirPermukaan = dtl.Opsi
+                                opsiJenis5 = dtl.Opsi
                                 PPhDiBayarLN = dtl.Bruto & ";" & dtl.Tarif & ";" & dtl.Pph & ";"
                             ElseIf dtl.IdJenisPenghasilan = 6 Then
-                                edtLapanganMigas = dtl.Opsi
+                                opsiJenis6 = dtl.Opsi
                                 TDiBayarDN_SW = dtl.Bruto & ";" & dtl.Tarif & ";" & dtl.Pph & ";"
                             ElseIf dtl.IdJenisPenghasilan = 7 Then
                                 TDiBayarLN_SW = dtl.Bruto & ";" & dtl.Tarif & ";" & dtl.Pph & ";"
@@ -837,39 +837,39 @@ Public Class LaporSpt
 
                         ' Each location option becomes a pair of flags: "DN" gives 1;0, "LN" gives
                         ' 0;1, and anything else gives two empty columns.
-                        If edtNomorBp = "DN" Then
+                        If opsiJenis2 = "DN" Then
                             strCsv &= "1;0;"
-                        ElseIf edtNomorBp = "LN" Then
+                        ElseIf opsiJenis2 = "LN" Then
                             strCsv &= "0;1;"
                         Else
                             strCsv &= ";;"
                         End If
 
-                        If edtTglBp = "DN" Then
+                        If opsiJenis3 = "DN" Then
                             strCsv &= "1;0;"
-                        ElseIf edtTglBp = "LN" Then
+                        ElseIf opsiJenis3 = "LN" Then
                             strCsv &= "0;1;"
                         Else
                             strCsv &= ";;"
                         End If
 
-                        If cboTempatBerenang = "DN" Then
+                        If opsiJenis4 = "DN" Then
                             strCsv &= "1;0;"
-                        ElseIf cboTempatBerenang = "LN" Then
+                        ElseIf opsiJenis4 = "LN" Then
                             strCsv &= "0;1;"
                         Else
                             strCsv &= ";;"
                         End If
-                        If edtAirPermukaan = "DN" Then
+                        If opsiJenis5 = "DN" Then
                             strCsv &= "1;0;"
-                        ElseIf edtAirPermukaan = "LN" Then
+                        ElseIf opsiJenis5 = "LN" Then
                             strCsv &= "0;1;"
                         Else
                             strCsv &= ";;"
                         End If
-                        If edtLapanganMigas = "DN" Then
+                        If opsiJenis6 = "DN" Then
                             strCsv &= "1;0;"
-                        ElseIf edtLapanganMigas = "LN" Then
+                        ElseIf opsiJenis6 = "LN" Then
                             strCsv &= "0;1;"
                         Else
                             strCsv &= ";;"
