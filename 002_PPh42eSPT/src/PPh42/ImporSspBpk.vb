@@ -383,7 +383,7 @@ Public Class ImporSspBpk
         'Validasi 5. Tanggal ok
         Dim str As String = tpl.TanggalPbk
         ' The date text is split on "/" and the parts are passed to ValidasiTanggal.
-        Dim tgls As String() = str.Split(CType("/", Char))
+        Dim tgls As String() = str.Split("/"c)
         If Not ValidasiTanggal(tgls) Then
             msgRecordInvalid = "Tanggal Pbk tidak valid."
             Return False
@@ -435,7 +435,7 @@ Public Class ImporSspBpk
 
         'Validasi 2. Tanggal ok
         Dim str As String = tpl.TglSsp
-        Dim tgls As String() = str.Split(CType("/", Char))
+        Dim tgls As String() = str.Split("/"c)
         If Not ValidasiTanggal(tgls) Then
             msgRecordInvalid = "Tanggal Bayar tidak valid."
             Return False
