@@ -28,8 +28,7 @@ Public Class BuktiPotong
         Try
             cmd.Connection = koneksi
             cmd.CommandText = "SELECT @@IDENTITY"
-            Dim y As Integer = cmd.ExecuteScalar
-            Return y
+            Return cmd.ExecuteScalar
         Finally
             cmd.Dispose()
         End Try
