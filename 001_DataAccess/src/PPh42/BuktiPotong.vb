@@ -70,8 +70,7 @@ Public Class BuktiPotong
             da.Fill(dt)
             ' The outer COUNT always yields one row. The count comes back as Object because the
             ' function declares no return type.
-            Dim sum As Object = dt.Rows(0)(0)
-            Return sum
+            Return dt.Rows(0)(0)
         Finally
             da.Dispose()
             cmd.Dispose()
