@@ -473,7 +473,6 @@ Module Utility
 
     Public Function GenerateRandomString() As String
         Dim rstring As String = "ABCDEFGHIJKLMNOPQRSTUVWXYZ0123456789"
-        Dim outputrnd As String
         Dim rnd As New Random
         Dim Sb As New Text.StringBuilder
 
@@ -482,8 +481,7 @@ Module Utility
             Dim startpos As Integer = rnd.Next(0, 35)
             Sb.Append(rstring.Substring(startpos, 1))
         Next
-        outputrnd = Sb.ToString
-        Return outputrnd
+        Return Sb.ToString
     End Function
 
     ''' <summary>
