@@ -44,7 +44,7 @@ Public Class MsExcel
             ' IMEX=1 makes the provider read mixed-type columns as text, so callers should
             ' expect string values there. ReadOnly=true keeps the workbook from being written
             ' through this connection.
-            Me.Koneksi = New OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Me.ExcelFilePath & "; Extended Properties=""Excel 12.0 Xml; HRD=Yes; IMEX=1; ReadOnly=true;"";")
+            Me.Koneksi = New OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Me.ExcelFilePath & "; Extended Properties=""Excel 12.0 Xml; HDR=Yes; IMEX=1; ReadOnly=true;"";")
         End If
 
         If Me.Koneksi.State <> ConnectionState.Open Then
