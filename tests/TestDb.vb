@@ -5,10 +5,10 @@
 Public Module TestDb
     Public Function NewDatabase() As String
         Dim dir = AppDomain.CurrentDomain.BaseDirectory
-        Dim script = IO.Path.Combine(dir, "002_PPh42eSPT", "src", "Database Kosong", "data.sql")
+        Dim script = IO.Path.Combine(dir, "PPh42eSPT", "src", "Database Kosong", "data.sql")
         Do Until IO.File.Exists(script)
             dir = IO.Path.GetDirectoryName(dir)
-            script = IO.Path.Combine(dir, "002_PPh42eSPT", "src", "Database Kosong", "data.sql")
+            script = IO.Path.Combine(dir, "PPh42eSPT", "src", "Database Kosong", "data.sql")
         Loop
 
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "data-" & Guid.NewGuid().ToString("N") & ".accdb")
