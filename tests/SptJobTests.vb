@@ -86,6 +86,10 @@ Public Class SptJobTests
         IsiSpt()
         Dim idAwal = Utility.SESSION_SPT.Id
 
+        ' A copy that fails on the way leaves no revision behind, so the same revision is made again.
+        Sql("CREATE TRIGGER gagal BEFORE INSERT ON TbPPh42DetilBuktiPotongA BEGIN SELECT RAISE(ABORT, 'gagal'); END")
+        Assert.Equal({"Error", "terbuka"}, BuatSpt(3, 1))
+        Sql("DROP TRIGGER gagal")
         Assert.Equal({"Info"}, BuatSpt(3, 1))
         Assert.Equal(1, Utility.SESSION_SPT.RevNo)
         Dim id = Utility.SESSION_SPT.Id

@@ -265,6 +265,25 @@ Public Class BuatSpt
             ' Kept in a field so the UI thread can show it. Catching here stops an exception from
             ' escaping the worker thread, which would end the process.
             ExCreateCsv = ex
+            ' The unfinished revision is deleted as Hapus SPT deletes one, and the earlier
+            ' revision's slips are active again, so the same revision can be created once more.
+            Dim daHeader As New DataAccess.HeaderSpt(ACCESS_FILE_PATH)
+            Dim daBp As New DataAccess.PPh42.BuktiPotong(ACCESS_FILE_PATH)
+            Try
+                daBp.Open()
+                daBp.HapusAllBp(Param.hdrTujuan.Id)
+                daBp.UpdateAllBpAActive(Param.hdrAwal.Id)
+                daBp.UpdateAllBpBActive(Param.hdrAwal.Id)
+                daHeader.Open()
+                daHeader.HapusHeader(Param.hdrTujuan.Id)
+            Catch exHapus As Exception
+                ' The first error is the one shown.
+            Finally
+                daBp.Close()
+                daBp.Dispose()
+                daHeader.Close()
+                daHeader.Dispose()
+            End Try
             RaiseEvent OnProcessError(Me, New System.EventArgs())
         End Try
     End Sub
