@@ -99,6 +99,17 @@ Public Class LaporJobTests
     Public Sub MenuCetakanDrawsTheSlipListAndTheDepositPage()
         Sesi.BukaSptBaru()
         IsiSpt()
+        ' 45 more slips of 1 put the list on two pages, and the SPT is not signed yet.
+        UbahInduk(Sub(i) i.A91 = "")
+        Using lp As New DataAccess.PPh42.LampiranSpt(Utility.ACCESS_FILE_PATH), bp As New DataAccess.PPh42.BuktiPotong(Utility.ACCESS_FILE_PATH)
+            lp.Open() : bp.Open()
+            Dim idLamp = lp.GetLampiranSpt(Utility.SESSION_SPT.Id, "2").Id
+            For n = 2 To 46
+                bp.SimpanBpA(New DataTemplate.PPh42.BuktiPotongA With {.IdLampiran = idLamp, .IdFormulir = "4", .Npwp = "240000001000000", .Nama = "PENERIMA HADIAH", .Nomor = "BP4-" & n, .Tanggal = "15/01/2021", .JumlahBruto = 1, .JumlahPPh = 1})
+            Next
+            lp.Close() : bp.Close()
+        End Using
+        Dim tinta = Function(bmp As Bitmap, x1 As Integer, x2 As Integer, y1 As Integer, y2 As Integer) Enumerable.Range(x1, x2 - x1).Any(Function(x) Enumerable.Range(y1, y2 - y1).Any(Function(y) bmp.GetPixel(x, y).R < 100))
         Using f As New ListCetak
             f.Show()
             Dim main = Global.PPh42.eSPT.My.MyProject.Forms.Main
@@ -106,13 +117,19 @@ Public Class LaporJobTests
                 f.DataGridView1.CurrentCell = f.DataGridView1.Rows(baris).Cells(1)
                 Assert.Empty(Klik(f.Button1))
                 Dim preview = main.MdiChildren.OfType(Of MyPrintPreviewDialog).Single()
-                Assert.Equal(1, Sesi.JumlahHalaman(preview.Document))
+                ' The eight date boxes (19 px apart) stay empty; the last page's JUMLAH row (y 207)
+                ' shows 10.000.045, the whole list, not the 1 of that page alone.
+                Dim kotak = If(baris = 1, New Point(628, 1121), New Point(605, 392))
+                Assert.Equal(If(baris = 1, 2, 1), Sesi.JumlahHalaman(preview.Document,
+                    Sub(bmp) Assert.False(Enumerable.Range(0, 8).Any(Function(k) tinta(bmp, kotak.X + k * 19 + 4, kotak.X + k * 19 + 15, kotak.Y + 4, kotak.Y + 15))),
+                    Sub(bmp) If baris = 1 Then Assert.True(tinta(bmp, 600, 680, 209, 219))))
                 preview.Dispose()
             Next
             ' The slip list page draws the rows read when the document was made.
             Dim dtCetak = CType(GetType(ListCetak).GetField("dtCetak", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DataTable)
+            Assert.Equal(46, dtCetak.Rows.Count)
             Assert.Equal({"240000001000000", "PENERIMA HADIAH", "BP4-001", "10000000", "2500000"},
-                         {"npwp", "nama", "nomor", "bruto", "pph"}.Select(Function(c) CStr(dtCetak.Rows.Cast(Of DataRow).Single()(c))))
+                         {"npwp", "nama", "nomor", "bruto", "pph"}.Select(Function(c) CStr(dtCetak.Rows(0)(c))))
         End Using
     End Sub
 

@@ -108,20 +108,25 @@ Public Module Sesi
 
     ''' <summary>
     ''' Draws the document's pages as a print controller would (there is no printer here) and
-    ''' counts them; halamanPertama, if given, gets the first page drawn on white.
+    ''' counts them; halamanPertama and halamanTerakhir, if given, get the first and the last page,
+    ''' each drawn on white.
     ''' </summary>
-    Public Function JumlahHalaman(ByVal doc As Printing.PrintDocument, Optional ByVal halamanPertama As Action(Of Bitmap) = Nothing) As Integer
+    Public Function JumlahHalaman(ByVal doc As Printing.PrintDocument, Optional ByVal halamanPertama As Action(Of Bitmap) = Nothing,
+                                  Optional ByVal halamanTerakhir As Action(Of Bitmap) = Nothing) As Integer
         Dim onPrintPage = GetType(Printing.PrintDocument).GetMethod("OnPrintPage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Dim halaman = 0
         Using bmp As New Bitmap(850, 1300), g = Graphics.FromImage(bmp)
             Dim e As Printing.PrintPageEventArgs
-            g.Clear(Color.White)
             Do
+                ' Each page gets a clean sheet, as a printer's own Graphics is new for every page.
+                g.ResetTransform()
+                g.Clear(Color.White)
                 e = New Printing.PrintPageEventArgs(g, New Rectangle(0, 0, 850, 1300), New Rectangle(0, 0, 850, 1300), doc.DefaultPageSettings)
                 onPrintPage.Invoke(doc, {e})
                 halaman += 1
                 If halaman = 1 AndAlso halamanPertama IsNot Nothing Then halamanPertama(bmp)
             Loop While e.HasMorePages AndAlso halaman < 5
+            If halamanTerakhir IsNot Nothing Then halamanTerakhir(bmp)
         End Using
         Return halaman
     End Function

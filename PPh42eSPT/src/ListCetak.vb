@@ -22,6 +22,12 @@ Public Class ListCetak
     Dim intPageToPrint As Integer
     Dim intPagePrinted As Integer
     ''' <summary>
+    ''' The slip list's sums run over every page drawn so far, so the JUMLAH row on the last page
+    ''' totals the whole list.
+    ''' </summary>
+    Dim sumBruto As Double
+    Dim sumPPh As Double
+    ''' <summary>
     ''' dtCetak is filled by PrepareDaftarBupotPPh42 and read page by page by
     ''' KertasDaftarDocToPrint. Preparing another slip list replaces it.
     ''' </summary>
@@ -1168,8 +1174,10 @@ Public Class ListCetak
             End If
 
             'Akumulasi Data Terakhir (Dihitung dari akhir Page)
-            Dim sumBruto As Double = 0
-            Dim sumPPh As Double = 0
+            If intPagePrinted = 0 Then
+                sumBruto = 0
+                sumPPh = 0
+            End If
 
             For h2 = intPagePrinted * rowPerPage To lastRow - 1
 
@@ -1273,7 +1281,7 @@ Public Class ListCetak
 
             e.Graphics.DrawString("Tanggal", nrmFont3a, Brushes.Black, New PointF(580, 1127))
             ' Only the first 8 characters, after removing any "/", reach the date boxes.
-            Dim str4 As String = pph42Induk.A91.ToString.PadLeft(4, "0"c) + "20" + pph42Induk.A91.ToString.PadLeft(7, "0"c)
+            Dim str4 As String = pph42Induk.A91
             charHeight2 = 19
             h2 = 0
             While (h2 < 8)
@@ -1588,7 +1596,7 @@ Public Class ListCetak
 
             e.Graphics.DrawString("Tanggal", nrmFont3a, Brushes.Black, New PointF(555, 395))
             ' Only the first 8 characters, after removing any "/", reach the date boxes.
-            Dim str4 As String = pph42Induk.A91.ToString.PadLeft(4, "0"c) + "20" + pph42Induk.A91.ToString.PadLeft(7, "0"c)
+            Dim str4 As String = pph42Induk.A91
             charHeight2 = 19
             h2 = 0
             While (h2 < 8)
