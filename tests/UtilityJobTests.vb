@@ -79,17 +79,22 @@ Public Class UtilityJobTests
             f.TbNpwp.Text = "240000001000000" : f.TbNama.Text = "pt mitra" : f.TbAlamat.Text = "jakarta"
             Assert.Equal({"Info"}, Klik(f.Button5).ToArray())
             Dim baris = Function() f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("npwp").Value & " " & r.Cells("nama").Value & " " & r.Cells("alamat").Value).ToArray()
-            Assert.Equal({"240000001000000 PT MITRA JAKARTA"}, baris())
+            Klik(f.Button1)
+            f.TbNpwp.Text = "240000002000000" : f.TbNama.Text = "pt dua" : f.TbAlamat.Text = "bandung"
+            Assert.Equal({"Info"}, Klik(f.Button5).ToArray())
+            Assert.Equal({"240000001000000 PT MITRA JAKARTA", "240000002000000 PT DUA BANDUNG"}, baris())
 
+            ' The edit saves over the row it opened, whatever NPWP the box holds.
             Sesi.KlikBaris(f.DataGridView1.Rows(0))
             Klik(f.Button2)
-            f.TbNama.Text = "pt mitra baru"
+            Assert.False(f.TbNpwp.Enabled)
+            f.TbNpwp.Text = "240000002000000" : f.TbNama.Text = "pt mitra baru"
             Assert.Equal({"Info"}, Klik(f.Button5).ToArray())
-            Assert.Equal({"240000001000000 PT MITRA BARU JAKARTA"}, baris())
+            Assert.Equal({"240000001000000 PT MITRA BARU JAKARTA", "240000002000000 PT DUA BANDUNG"}, baris())
 
             Sesi.KlikBaris(f.DataGridView1.Rows(0))
             Assert.Equal({"Konfirmasi", "Info"}, Klik(f.Button3).ToArray())
-            Assert.Empty(baris())
+            Assert.Equal({"240000002000000 PT DUA BANDUNG"}, baris())
         End Using
     End Sub
 

@@ -30,6 +30,7 @@ Public Class LawanTransaksi
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Try
             EditMode = False
+            TbNpwp.Enabled = True
             ClearDetilInputan()
             Me.Panel1.Visible = True
             TbNpwp.Focus()
@@ -42,6 +43,8 @@ Public Class LawanTransaksi
         Try
             If Me.DataGridView1.SelectedRows.Count > 0 Then
                 EditMode = True
+                ' The NPWP is the key that the update finds the row by, so it cannot be changed here.
+                TbNpwp.Enabled = False
                 NpwpEdit = Me.DataGridView1.Rows(DataGridView1.SelectedRows(0).Index).Cells("npwp").Value
                 Me.Panel1.Visible = True
                 TbNpwp.Text = Me.DataGridView1.Rows(DataGridView1.SelectedRows(0).Index).Cells("npwp").Value
@@ -104,9 +107,10 @@ Public Class LawanTransaksi
         Dim LawanTransaksi As New DataTemplate.LawanTransaksi()
         Try
             MsAccess.Open()
-            ' The NPWP goes through RemoveFormatNpwp, so the mask's dots and dash do not reach the
-            ' data layer. Nama and Alamat are uppercased, then passed through AddQuoteOnSql.
-            LawanTransaksi.Npwp = RemoveFormatNpwp(TbNpwp.Text)
+            ' A new NPWP goes through RemoveFormatNpwp, so the mask's dots and dash do not reach the
+            ' data layer, and an edit keeps the NPWP of the row it opened. Nama and Alamat are
+            ' uppercased, then passed through AddQuoteOnSql.
+            LawanTransaksi.Npwp = If(EditMode, NpwpEdit, RemoveFormatNpwp(TbNpwp.Text))
             LawanTransaksi.Nama = AddQuoteOnSql(TbNama.Text.ToUpper)
             LawanTransaksi.Alamat = AddQuoteOnSql(TbAlamat.Text.ToUpper)
             If EditMode Then
