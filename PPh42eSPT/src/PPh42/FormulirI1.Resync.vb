@@ -373,7 +373,7 @@ Partial Public Class FormulirI1
         Finally
             ' Runs on success and on any exception, so each accessor is disposed even when an
             ' earlier step threw.
-            Da.Open()
+            Da.Close()
             Da.Dispose()
 
             dr.Close()
