@@ -458,11 +458,11 @@ Module Utility
     End Sub
 
     ''' <summary>
-    ''' Truncates to whole thousands through the string form. For example, 1234567 gives 1234000;
-    ''' three characters or fewer give 0.
+    ''' Truncates to whole thousands through the string form of the whole part. For example,
+    ''' 1234567.5 gives 1234000; three characters or fewer give 0.
     ''' </summary>
     Public Function RibuanPenuh(rp As Double) As Double
-        Dim str As String = CStr(rp)
+        Dim str As String = CStr(Fix(rp))
         If str.Length > 3 Then
             str = Mid(str, 1, str.Length - 3) + "000"
         Else
