@@ -109,7 +109,6 @@ Public Class LaporJobTests
             Next
             lp.Close() : bp.Close()
         End Using
-        Dim tinta = Function(bmp As Bitmap, x1 As Integer, x2 As Integer, y1 As Integer, y2 As Integer) Enumerable.Range(x1, x2 - x1).Any(Function(x) Enumerable.Range(y1, y2 - y1).Any(Function(y) bmp.GetPixel(x, y).R < 100))
         Using f As New ListCetak
             f.Show()
             Dim main = Global.PPh42.eSPT.My.MyProject.Forms.Main
@@ -121,8 +120,8 @@ Public Class LaporJobTests
                 ' shows 10.000.045, the whole list, not the 1 of that page alone.
                 Dim kotak = If(baris = 1, New Point(628, 1121), New Point(605, 392))
                 Assert.Equal(If(baris = 1, 2, 1), Sesi.JumlahHalaman(preview.Document,
-                    Sub(bmp) Assert.False(Enumerable.Range(0, 8).Any(Function(k) tinta(bmp, kotak.X + k * 19 + 4, kotak.X + k * 19 + 15, kotak.Y + 4, kotak.Y + 15))),
-                    Sub(bmp) If baris = 1 Then Assert.True(tinta(bmp, 600, 680, 209, 219))))
+                    Sub(bmp) Assert.False(Enumerable.Range(0, 8).Any(Function(k) Sesi.Tinta(bmp, kotak.X + k * 19 + 4, kotak.X + k * 19 + 15, kotak.Y + 4, kotak.Y + 15))),
+                    Sub(bmp) If baris = 1 Then Assert.True(Sesi.Tinta(bmp, 600, 680, 209, 219))))
                 preview.Dispose()
             Next
             ' The slip list page draws the rows read when the document was made.

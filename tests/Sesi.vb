@@ -107,6 +107,13 @@ Public Module Sesi
     End Sub
 
     ''' <summary>
+    ''' True when a pixel of the page in x1 to x2 - 1 and y1 to y2 - 1 is dark, as ink is.
+    ''' </summary>
+    Public Function Tinta(ByVal bmp As Bitmap, ByVal x1 As Integer, ByVal x2 As Integer, ByVal y1 As Integer, ByVal y2 As Integer) As Boolean
+        Return Enumerable.Range(x1, x2 - x1).Any(Function(x) Enumerable.Range(y1, y2 - y1).Any(Function(y) bmp.GetPixel(x, y).R < 100))
+    End Function
+
+    ''' <summary>
     ''' Draws the document's pages as a print controller would (there is no printer here) and
     ''' counts them; halamanPertama and halamanTerakhir, if given, get the first and the last page,
     ''' each drawn on white.

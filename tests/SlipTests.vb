@@ -56,7 +56,7 @@ Public Class SlipTests
             ' theirs left of x 580 in the object value column, rows 9 and 11a (716, 776) none; the
             ' C.3 count stands in its box on line 3 (y 925). A zero prints only "0" at the right edge.
             Assert.Equal(1, Sesi.JumlahHalaman(preview.Document, Sub(bmp)
-                                                                     Dim tinta = Function(x1 As Integer, x2 As Integer, y As Integer) Enumerable.Range(x1, x2 - x1).Any(Function(x) Enumerable.Range(y + 3, 10).Any(Function(yy) bmp.GetPixel(x, yy).R < 100))
+                                                                     Dim tinta = Function(x1 As Integer, x2 As Integer, y As Integer) Sesi.Tinta(bmp, x1, x2, y + 3, y + 13)
                                                                      Assert.Equal({True, True, True, True, False, False, True}, {431, 686, 746, 806, 716, 776}.Select(Function(y) tinta(452, 580, y)).Concat({tinta(353, 397, 925)}))
                                                                  End Sub))
             preview.Dispose()
